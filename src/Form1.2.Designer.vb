@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MainLog As System.Windows.Forms.ListBox
+    Friend WithEvents MediaPlayer1 As AxWMPLib.AxWindowsMediaPlayer
+    Friend WithEvents ButPlay As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ButStop As System.Windows.Forms.Button
+    Friend WithEvents OrgUrl As System.Windows.Forms.Label
+    Friend WithEvents GoKonfig As System.Windows.Forms.Button
+    Friend WithEvents ExitBut As System.Windows.Forms.Button
+    Friend WithEvents MinButt As System.Windows.Forms.Button
+    Friend WithEvents PLabel1 As System.Windows.Forms.Label
+    Friend WithEvents PWTB As System.Windows.Forms.TextBox
+    Friend WithEvents RHeader As System.Windows.Forms.Label
+    Friend WithEvents SysStatus As System.Windows.Forms.Label
+    Friend WithEvents DirectorySearcher1 As System.DirectoryServices.DirectorySearcher
+    Friend WithEvents Period As System.Windows.Forms.ComboBox
+    Friend WithEvents AFilter As System.Windows.Forms.TextBox
+    Friend WithEvents BFilter As System.Windows.Forms.TextBox
+    Friend WithEvents TagFilter As System.Windows.Forms.ComboBox
+    Friend WithEvents MLmall As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PrevRecord As System.Windows.Forms.Button
+    Friend WithEvents NextRecord As System.Windows.Forms.Button
+    Friend WithEvents PLTimer As System.Windows.Forms.Timer
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents MyHelp As System.Windows.Forms.Button
+    Friend WithEvents ButMute As System.Windows.Forms.Button
+    Friend WithEvents EE As System.Windows.Forms.Button
+    Friend WithEvents RescUeTimer As System.Windows.Forms.Timer
+    Friend WithEvents TTRpic As System.Windows.Forms.PictureBox
+    Friend WithEvents Arbeitsbuffer As System.Windows.Forms.ListBox
+    Friend WithEvents RECtry As System.Windows.Forms.Button
+    Friend WithEvents RecRST As System.Windows.Forms.Button
+    Friend WithEvents AussB1 As System.Windows.Forms.Button
+    Friend WithEvents AussB2 As System.Windows.Forms.Button
+    Friend WithEvents ButX2 As System.Windows.Forms.Button
+    Friend WithEvents JustPlay As System.Windows.Forms.Button
+    Friend WithEvents BrowseFolder As System.Windows.Forms.Button
+    Friend WithEvents BrowseDir As System.Windows.Forms.Label
+    Friend WithEvents iQMLinkLed As System.Windows.Forms.TextBox
+    Friend WithEvents iQMLIst As System.Windows.Forms.Button
+    Friend WithEvents iQMablist As System.Windows.Forms.TextBox
+    Friend WithEvents iQMlistLed As System.Windows.Forms.TextBox
+    Friend WithEvents iQMArbeitsbuffer As System.Windows.Forms.ListBox
+    Friend WithEvents JobBuffer As System.Windows.Forms.ListBox
+    Friend WithEvents LabRC As System.Windows.Forms.Label
+    Friend WithEvents EditNote As System.Windows.Forms.Button
+End Class

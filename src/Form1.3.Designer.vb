@@ -1,0 +1,64 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Archiv As System.Windows.Forms.Button
+    Friend WithEvents OptionPannel As System.Windows.Forms.Label
+    Friend WithEvents iQMlab As System.Windows.Forms.Label
+    Friend WithEvents NoteText As System.Windows.Forms.TextBox
+    Friend WithEvents Volsumme2 As System.Windows.Forms.TrackBar
+    Friend WithEvents RightVolume2 As System.Windows.Forms.TrackBar
+    Friend WithEvents LeftVolume2 As System.Windows.Forms.TrackBar
+    Friend WithEvents PlayRC As System.Windows.Forms.Label
+    Friend WithEvents S_Monat As System.Windows.Forms.ComboBox
+    Friend WithEvents NoFiles As System.Windows.Forms.Label
+    Friend WithEvents TransSW As System.Windows.Forms.TrackBar
+    Friend WithEvents TransPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents NoRoot As System.Windows.Forms.PictureBox
+    Friend WithEvents DelLeft As System.Windows.Forms.ProgressBar
+    Friend WithEvents DelRight As System.Windows.Forms.ProgressBar
+    Friend WithEvents Snap1 As System.Windows.Forms.Button
+    Friend WithEvents Snap3 As System.Windows.Forms.Button
+    Friend WithEvents Snap2 As System.Windows.Forms.Button
+    Friend WithEvents Snap4 As System.Windows.Forms.Button
+    Friend WithEvents AussALL As System.Windows.Forms.Button
+    Friend WithEvents LabProc As System.Windows.Forms.TextBox
+    Friend WithEvents FDim As System.Windows.Forms.TextBox
+    Friend WithEvents Tafel1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Tafel2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox36 As System.Windows.Forms.PictureBox
+    Friend WithEvents GLButPlay As System.Windows.Forms.PictureBox
+    Friend WithEvents GL2ButPlay As System.Windows.Forms.PictureBox
+    Friend WithEvents GL2EE As System.Windows.Forms.PictureBox
+    Friend WithEvents GL2ButStop As System.Windows.Forms.PictureBox
+    Friend WithEvents UserSperre As System.Windows.Forms.Button
+    Friend WithEvents Deckel As System.Windows.Forms.PictureBox
+    Friend WithEvents VPB1 As System.Windows.Forms.PictureBox
+    Friend WithEvents VPB2 As System.Windows.Forms.PictureBox
+    Friend WithEvents VPB3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox28 As System.Windows.Forms.PictureBox
+    Friend WithEvents GlimSearch As System.Windows.Forms.PictureBox
+    Friend WithEvents LOnOff As System.Windows.Forms.Button
+    Friend WithEvents ROnOff As System.Windows.Forms.Button
+    Friend WithEvents RecPosition2 As MB.Controls.ColorSlider
+    Friend WithEvents Picwave As System.Windows.Forms.PictureBox
+    Friend WithEvents StrichO As System.Windows.Forms.PictureBox
+    Friend WithEvents SuchPan As System.Windows.Forms.Panel
+    Friend WithEvents LabEnc As System.Windows.Forms.PictureBox
+    Friend WithEvents PlessVolume As System.Windows.Forms.PictureBox
+    Friend WithEvents PanMem As System.Windows.Forms.Panel
+    Friend WithEvents Ziehen As System.Windows.Forms.Label
+    Friend WithEvents PplGr As System.Windows.Forms.Panel
+    Friend WithEvents Daempf3 As System.Windows.Forms.Button
+    Friend WithEvents Daempf2 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PegelBGD As System.Windows.Forms.PictureBox
+    Friend WithEvents TPB1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents LBschoen As System.Windows.Forms.ListBox
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents TabHeader As System.Windows.Forms.Label
+
+End Class
