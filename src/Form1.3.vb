@@ -134,7 +134,11 @@ Partial Public Class Form1
 
         Dim displayName As String = "DISPLAY"
         Dim aBlankString As String = ""
-        scrdc = CreateDC(displayName, aBlankString, 0, System.IntPtr.Zero)
+        Try
+            scrdc = CreateDC(displayName, aBlankString, 0, System.IntPtr.Zero)
+        Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+            ' No gdi32 (Mono on Linux): no device context can be had.
+        End Try
         If scrdc <> System.IntPtr.Zero Then
             desDPI = GetDeviceCaps(scrdc, 88)
             ' A new device context is created on every call, so it must be freed here.
