@@ -655,7 +655,7 @@ Partial Public Class Form1
             ' The list is rebound only when the file count changes. Timer ticks with an unchanged
             ' count leave MainLog and its selection alone, even if a file was swapped for another.
             If stackFileListe.Count <> MainLog.Items.Count Then
-                MainLog.DataSource = New List(Of FileInfo)(From filz In stackFileListe Order By filz.Name Descending)
+                MainLog.DataSource = New List(Of String)(From filz In stackFileListe Order By filz.Name Descending Select filz.Name)
                 LabEintr.Text = MainLog.Items.Count.ToString
             End If
             KeinFile()

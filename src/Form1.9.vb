@@ -141,10 +141,10 @@ Partial Public Class Form1
 
             If DateHeader.Tag = "" Then
                 qry = From fi In dirF Order By fi.ToString Ascending
-                MainLog.DataSource = New List(Of FileInfo)(qry)
+                MainLog.DataSource = New List(Of String)(From fi In qry Select fi.Name)
             Else
                 qry3 = From fi In dirF Order By fi.ToString Descending
-                MainLog.DataSource = New List(Of FileInfo)(qry3)
+                MainLog.DataSource = New List(Of String)(From fi In qry3 Select fi.Name)
             End If
             LabEintr.Text = MainLog.Items.Count.ToString
             KeinFile()
@@ -340,11 +340,11 @@ Partial Public Class Form1
             mycnt = 0
             If DateHeader.Tag = "" Then
                 qry = From fi In dirF Order By fi.ToString Ascending
-                MainLog.DataSource = New List(Of FileInfo)(qry)
+                MainLog.DataSource = New List(Of String)(From fi In qry Select fi.Name)
                 UpOrdown = False
             Else
                 qry3 = From fi In dirF Order By fi.ToString Descending
-                MainLog.DataSource = New List(Of FileInfo)(qry3)
+                MainLog.DataSource = New List(Of String)(From fi In qry3 Select fi.Name)
                 UpOrdown = True
             End If
             laenge = MainLog.DataSource.Count - 1
