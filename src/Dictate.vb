@@ -14,9 +14,9 @@ Public Class Dictate
         End If
     End Sub
     Private Sub Dictate_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any close, including the title-bar button, presses the main window's Transcription
-        ' button.
-        Form1.Transcription.PerformClick()
+        ' Any close, including the title-bar button, runs the main window's Transcription menu
+        ' item (Mono's PerformClick on a menu item does not reach the menu's ItemClicked).
+        Form1.ContSetup_ItemClicked(Form1.ContSetup, New ToolStripItemClickedEventArgs(Form1.Transcription))
     End Sub
 
     Private Sub Dictate_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -87,9 +87,9 @@ Partial Public Class Form1
 
             mytext = My.Computer.FileSystem.ReadAllText(MyEncodet)
             mytext = AESent(mytext)
-            ' The AESent result is written back through Encoding.Default, the system ANSI code
-            ' page, so the bytes on disk depend on that code page.
-            Dim bytes() As Byte = Encoding.Default.GetBytes(mytext)
+            ' The AESent result is written back through the Windows ANSI code page 1252, which
+            ' gives each character back as the one byte it was made from.
+            Dim bytes() As Byte = Encoding.GetEncoding(1252).GetBytes(mytext)
             My.Computer.FileSystem.WriteAllBytes(myREC & orgurl, bytes, False)
             Mydecriptfile = myREC & orgurl
             SysStatus.Text = ""

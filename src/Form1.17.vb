@@ -465,7 +465,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ContSetup_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContSetup.ItemClicked
+    Friend Sub ContSetup_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContSetup.ItemClicked
         Select Case e.ClickedItem.Name
             Case "Setup"
                 oeffnesetup()

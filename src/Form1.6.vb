@@ -152,9 +152,9 @@ Partial Public Class Form1
                             AESflag = False
                         End If
                     End If
-                    ' AESnoGo stops playback and clears the player URL before anything else is
-                    ' loaded.
-                    If AESnoGo = True Then
+                    ' A recording that could not be decrypted (AESflag with AESnoGo) stops playback
+                    ' and clears the player URL before anything else is loaded.
+                    If AESflag = True And AESnoGo = True Then
                         MediaPlayer1.URL = ""
                         Exit Sub
                     Else

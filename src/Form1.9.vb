@@ -302,11 +302,10 @@ Partial Public Class Form1
                 v = System.IO.Directory.GetFiles(ActPath)
                 Dim vFiles() As String = Array.FindAll(v, AddressOf br2.IsName)
                 Dim ll As Integer
-                ' Cuts the folder prefix so that only the name is listed. This works only when
-                ' BrowseDir.Text ends with the separator. Names are cut at 188 characters.
+                ' Only the file name is listed, cut at 188 characters.
                 ll = Len(BrowseDir.Text) + 1
                 For br = 0 To vFiles.Count - 1
-                    vFiles(br) = Mid(vFiles(br), ll, 188)
+                    vFiles(br) = Mid(Path.GetFileName(vFiles(br)), 1, 188)
                 Next
                 MainLog.DataSource = vFiles
 
