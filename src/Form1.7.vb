@@ -164,6 +164,7 @@ Partial Public Class Form1
         ' A missing Tag becomes an empty string, so later code reads a string from it.
         If PlessVolume.Tag = Nothing Then PlessVolume.Tag = ""
         If PlessCDR.Tag = Nothing Then PlessCDR.Tag = ""
+        If LessDir.Tag = Nothing Then LessDir.Tag = ""
 
         myHight = myH.Location.Y + myH.Height
 
