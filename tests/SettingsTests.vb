@@ -16,7 +16,7 @@ Public Class SettingsTests
     End Property
 
     ''' <summary>Runs the test body on the UI thread and puts the settings back as they were: the
-    ''' dialog's values, iPlayer_Setup.xml and the main window's lock and prompt.</summary>
+    ''' dialog's values, iPlayer_Setup.xml and the main window's lock, prompt and size.</summary>
     Private Shared Sub Kept(body As Action(Of ixbeDex.Form1))
         UI.Run(Sub()
                    Dim f = UI.Main()
@@ -24,6 +24,7 @@ Public Class SettingsTests
                    Dim before As Byte() = If(File.Exists(SetupFile), File.ReadAllBytes(SetupFile), Nothing)
                    K.setup_speichern()
                    Dim values = File.ReadAllBytes(SetupFile)
+                   Dim size = f.Size, compact = f.PlessCDR.Tag, details = f.PlessCDR.Visible
                    Try
                        body(f)
                    Finally
@@ -37,6 +38,9 @@ Public Class SettingsTests
                        f.Deckel.Visible = False
                        f.PWTB.Visible = False
                        f.PLabel1.Visible = False
+                       f.PlessCDR.Tag = compact        ' ARecDetz on and off again leaves the compact height
+                       f.PlessCDR.Visible = details
+                       f.Size = size
                    End Try
                End Sub)
     End Sub
