@@ -1,8 +1,9 @@
 ' Stand-in for the Windows Media Player ActiveX control (AxInterop.WMPLib). Windows Media Player
 ' is a renderer, so this control makes no sound. It reads the length of the file (WAV from its
 ' header, MP3 from its frames) and the WAV samples, runs the position in real time, keeps volume,
-' balance and mute, and raises PlayStateChange on each real change of state. The audio device
-' stand-in (CoreAudioApi) measures the samples of the player that renders now.
+' balance and mute, and raises PlayStateChange on each real change of state (at the end of the
+' media: MediaEnded, then Stopped). The audio device stand-in (CoreAudioApi) measures the samples
+' of the player that renders now.
 Imports System.IO
 Imports System.Windows.Forms
 Imports WMPLib
@@ -169,6 +170,8 @@ Namespace Global.AxWMPLib
                 _clock.Reset()
                 _startPosition = 0
                 SetState(WMPPlayState.wmppsMediaEnded)
+                ' As Windows Media Player does, the player stops after the media has ended.
+                If _state = WMPPlayState.wmppsMediaEnded Then SetState(WMPPlayState.wmppsStopped)
             End If
         End Sub
 
