@@ -473,7 +473,9 @@ Partial Public Class Form1
                 Exit Sub
             End If
             ' Indices are copied one to one, so LBschoen and MainLog must hold the same items in
-            ' the same order.
+            ' the same order. Under Mono the bound MainLog selects row 0 again when its selection
+            ' is cleared away from row 0, so it is cleared a second time.
+            MainLog.ClearSelected()
             MainLog.ClearSelected()
             Dim I As Integer
             For I = 0 To LBschoen.SelectedItems.Count - 1

@@ -25,8 +25,8 @@ Partial Public Class Form1
             device = MMDeviceEnumerator.GetDefaultAudioEndpoint(DataFlow.Render, Role.Multimedia)
 
             SperreSuche()
-            ' The playlist index comes from the PlistCnt text, and non-numeric text gives index 0.
-            OrgUrl.Text = Playlist(CInt(Val(PlistCnt.Text)))
+            ' The callers set ActualClip to the playlist entry to play.
+            OrgUrl.Text = ActualClip
             StarteWiedergabe()
             RCSPressPl = False
             ' StarteWiedergabe can leave OrgUrl empty. Playback then stops here, before the

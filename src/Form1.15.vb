@@ -416,7 +416,8 @@ Partial Public Class Form1
             If ix + 1 < MainLog.Items.Count Then
                 ix = MainLog.SelectedIndex
                 ' Clearing with -1 first leaves only the new row selected, so SelectedItems(0)
-                ' below is that row.
+                ' below is that row. Under Mono the first -1 selects row 0 again, so it is given twice.
+                MainLog.SelectedIndex = -1
                 MainLog.SelectedIndex = -1
                 MainLog.SelectedIndex = ix + 1
                 SCHflag = True
@@ -446,6 +447,7 @@ Partial Public Class Form1
             ' Nothing happens on the first row or with no selection (-1).
             If ix - 1 > -1 Then
                 ix = MainLog.SelectedIndex
+                MainLog.SelectedIndex = -1
                 MainLog.SelectedIndex = -1
                 MainLog.SelectedIndex = ix - 1
                 SCHflag = True

@@ -497,6 +497,7 @@ Partial Public Class Form1
                 Case 3
 
                     SysStatus.Text = ""
+                    inPlay = True
 
                     ' PlayerStart marks the first Playing event after a start. Duration and slider
                     ' ranges are set once here; resuming from pause skips this block.
@@ -609,11 +610,9 @@ Partial Public Class Form1
 
     Private Sub PressPause()
         Try
-            inPlay = False
             NotifyIcon1.Icon = My.Resources.PlPaus01
             NotifyIcon1.Text = "pelvovo Player" + vbCr & "Pause"
-            ' The pause flags and tray icon change even with no clip loaded; only the player call
-            ' is skipped.
+            ' The tray icon changes even with no clip loaded; only the player call is skipped.
             If OrgUrl.Text = "" Then Exit Sub
             GLButPlay.Visible = True
             MediaPlayer1.Ctlcontrols.pause()

@@ -333,7 +333,7 @@ Partial Public Class Form1
             ' year_month_tag_time_caller.direction.callee, optional "T"+code, extension.
             strW = DevsA & "_" & DevsE & "_" & Tagname & "_" & "*" & "_" & FilterAname & "." & IOname & "." & FilterBname & TANname & IOrich
 
-            dirF = RecDir.GetFiles(strW)
+            dirF = RecDir.GetFiles(strW).OrderBy(Function(fi) fi.ToString).ToArray
             ReDim arrT(10)
 
 
@@ -350,8 +350,8 @@ Partial Public Class Form1
             laenge = MainLog.DataSource.Count - 1
             mycnt = laenge + 1
             ' The sizes are taken from dirF by position, not from the listed item. So the list
-            ' order must be dirF order, and descending walks dirF from the end. This assumes
-            ' GetFiles returns names ascending.
+            ' order must be dirF order (sorted ascending above), and descending walks dirF from
+            ' the end.
             For cc = 0 To laenge
                 arrT = MainLog.Items(cc).ToString.Split("_"c)
                 fsize = ""
@@ -374,8 +374,8 @@ Partial Public Class Form1
                     ' A three-digit time lacks its leading zero: "930" → "0930" → "09:30".
                     If Len(arrT(3)) = 3 Then arrT(3) = "0" + arrT(3)
                     dateORG = Space(1) + arrT(2) + "-" + arrT(1) + "-" + arrT(0) + Space(2) + Mid(arrT(3), 1, 2) + ":" + Mid(arrT(3), 3, 2) + Space(5)
-                    ' The rest after the time is caller.direction.callee. "i" is shown as incoming
-                    ' "<-", anything else as "->". The caller is padded or cut to 22 characters.
+                    ' The rest after the time is caller.direction.callee. "i" or "I" is shown as
+                    ' incoming "<-", anything else as "->". The caller is padded or cut to 22 characters.
                     arrT = arrT(4).Split(".")
                 Else
                     ' Names without enough "_" fields are shown as they are.
@@ -384,7 +384,7 @@ Partial Public Class Form1
 
                 If arrT.Count > 1 Then
                     dateORG = dateORG + Mid(arrT(0) + Space(22), 1, 22) + vbTab
-                    If arrT(1) = "i" Then dateORG = dateORG + "<-  " Else dateORG = dateORG + "->  "
+                    If LCase(arrT(1)) = "i" Then dateORG = dateORG + "<-  " Else dateORG = dateORG + "->  "
                     dateORG = dateORG + arrT(2)
                 Else
                     dateORG = MainLog.Items(cc).ToString
