@@ -2,6 +2,7 @@ Imports WMPLib.WMPPlayState
 
 ''' <summary>Browsing and playing recordings (issue 5), on WAV files the tests write into their own store.</summary>
 Public Class PlayTests
+    Implements IDisposable
     Private Shared ReadOnly Store As String = Path.Combine(UI.Home, "playstore") & "/"
     Private Const A As String = "2026_12_15_1430_201.I.0301234_12_ABC1"   ' 3 s, left loud
     Private Const B As String = "2026_12_16_0930_202.O.0309999_5_ABC2"    ' 5 s, right loud
@@ -23,9 +24,12 @@ Public Class PlayTests
         End Using
     End Sub
 
+    Private Shared foundStore As String
+
     ''' <summary>Sets the store path as setup_lesen does, and lists December with no filters.</summary>
     Private Shared Function Ready() As ixbeDex.Form1
         Dim f = UI.Main()
+        foundStore = ixbeDex.My.MyProject.Forms.Konfig.PlStorePath.Text
         UI.Pump(3, Function() Not f.playRemote)    ' the first PLTimer tick clears it
         If Not Directory.Exists(Store) Then
             Tone(A & ".wav", 3, 16000, 8000) : Tone(B & ".wav", 5, 8000, 16000) : Tone(C & ".wav", 2, 16000, 16000)
@@ -46,6 +50,19 @@ Public Class PlayTests
         f.Period.SelectedIndex = f.Period.Items.IndexOf("2026_12")
         Return f
     End Function
+
+    ''' <summary>Leaves the window as it starts: nothing loaded, no month listed, the store path as found.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   f.EE.PerformClick()
+                   ixbeDex.My.MyProject.Forms.Konfig.PlStorePath.Text = foundStore
+                   f.StoreRoot = foundStore
+                   f.Periode = ""
+                   f.Normlist.PerformClick()
+                   If Not f.showDirflag Then f.Normlist.PerformClick()
+               End Sub)
+    End Sub
 
     Private Shared Sub Pick(f As ixbeDex.Form1, ParamArray rows As Integer())
         f.LBschoen.ClearSelected()
