@@ -334,6 +334,7 @@ Public Class PlayTests
                    Try
                        Pick(f, 1)
                        f.ButPlay.PerformClick()
+                       Raise(f.SlMemory, "OnClick", EventArgs.Empty)     ' opens the marks panel
                        f.Snap2.PerformClick()
                        Assert.True(UI.Pump(3, Function() f.RecPosition2.Value >= 1))
                        f.AussB1.PerformClick()
@@ -351,6 +352,7 @@ Public Class PlayTests
                        Assert.Equal("", f.Auss2A.Text)
                    Finally
                        If f.DoAllLoop Then f.AussALL.PerformClick()
+                       If f.SlMemory.Tag = "M" Then Raise(f.SlMemory, "OnClick", EventArgs.Empty)
                        f.EE.PerformClick()
                    End Try
                End Sub)
@@ -363,6 +365,7 @@ Public Class PlayTests
                    Try
                        Pick(f, 1)
                        f.ButPlay.PerformClick()
+                       Raise(f.SlMemory, "OnClick", EventArgs.Empty)     ' opens the marks panel
                        f.Snap3.PerformClick()
                        Assert.True(UI.Pump(4, Function() f.RecPosition2.Value >= 3))
                        f.AussB1.PerformClick()
@@ -375,6 +378,7 @@ Public Class PlayTests
                        Assert.True(Jumps(f, 2.5)(1) > 0.8)     ' from between B and A on to A
                        Assert.True(Pos(f) >= 3)
                    Finally
+                       If f.SlMemory.Tag = "M" Then Raise(f.SlMemory, "OnClick", EventArgs.Empty)
                        f.EE.PerformClick()
                    End Try
                End Sub)
