@@ -44,8 +44,6 @@ Public Class PlayTests
         f.AFilter.Text = "" : f.BFilter.Text = "" : f.IOdir = "*" : f.formatTyp = 0 : f.DateHeader.Tag = ""
         ' As at start: no server view, no store or month kept from an archive or rescue visit.
         f.BeAslave = False : f.HttpView = False : f.StoreRTtmp = "" : f.PerioTmp = ""
-        ' Until Form1.resx places the controls, LessAudio gives the lists no rows.
-        If f.GlimSearch.Top < f.LBschoen.Top + 100 Then f.GlimSearch.Top = f.LBschoen.Top + 200
         f.Normlist.PerformClick()
         If Not f.showDirflag Then f.Normlist.PerformClick()
         f.TagFilter.SelectedIndex = 0
