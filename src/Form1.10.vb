@@ -148,7 +148,7 @@ Partial Public Class Form1
                             'Limitation
                             rlinkDown()
                             rLinkOK = False
-                            RecEneabled = False
+                            rEneabled = False
 
                     End Select
                 Else
@@ -350,8 +350,8 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            SysStatus.Text = "Link to Recorder fails"
-            PingBoolean = False
+            SysStatus.Text = "Link to iQM fails"
+            iQMPingBoolean = False
             If Not iQMclient.Connected Then
                 If iQMWarschonmal = True Then
                     iQMstreamr.Close()

@@ -402,7 +402,7 @@ Partial Public Class Form1
 
                             Try
                                 iQMLinkOK = False
-                                If checkServer() Then
+                                If My.Computer.Network.Ping(Konfig.iSSIPadr.Text, 500) Then
                                     iQMPingBoolean = True
                                 Else
                                     iQMPingBoolean = False
@@ -440,6 +440,7 @@ Partial Public Class Form1
                                 MLst = MisC(0, 0)
                                 If MLst > 0 Then
                                     MLCnt = 0
+                                    RRliste.ListView1.Items.Clear()
 
                                     ' Rows 1 to 20 form a ring, and MisC(0,0) gives the start row.
                                     ' Walking down and wrapping from 1 to 20 visits each row once
@@ -461,6 +462,7 @@ Partial Public Class Form1
                                         If MCIFields(2) = "" And Not MCIFields(0) = "" Then MLCnt = MLCnt + 1
 
                                         MCI = New ListViewItem(MCIFields)
+                                        RRliste.ListView1.Items.Add(MCI)
 
                                         MLst = MLst - 1
                                         If MLst = 0 Then MLst = 20 ' Müssen noch mal nach oben
