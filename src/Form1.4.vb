@@ -51,11 +51,13 @@ Partial Public Class Form1
                             Try
                                 Dim InpMessage As String
                                 Dim j As Integer
+                                Dim Zeile As String
 
                                 InpMessage = ""
                                 ' Upper-cased before matching, so "ipl", "Connection: close" and
                                 ' "keep-alive" match in any case.
-                                InpMessage = UCase(conn.xstreamr.ReadLine) 'Text in A-Z groß schreiben
+                                Zeile = conn.xstreamr.ReadLine
+                                InpMessage = UCase(Zeile) 'Text in A-Z groß schreiben
                                 ' ReadLine returns Nothing at end of stream, and VB compares
                                 ' Nothing equal to "". A closed peer and a blank line both take
                                 ' the Else branch.
@@ -69,6 +71,8 @@ Partial Public Class Form1
                                             ' with the equals sign kept. "IPL" directly followed
                                             ' by a space yields an empty command.
                                             InpMessage = Mid(InpMessage, 4, j - 4)
+                                            ' The track keeps the case it was sent in, as file names are case-sensitive here.
+                                            If Mid(InpMessage, 1, 4) = "TRAC" Then InpMessage = "TRAC" & Mid(Zeile, InStr(UCase(Zeile), "IPL") + 7, j - 8)
                                             ' An identical command straight after the last one
                                             ' only clears LastMessage. Repeats therefore
                                             ' alternate: the first, third and fifth copies call

@@ -114,6 +114,7 @@ Public Class LinksTests
         f.NoRecCred = False
         f.LinkOK = False
         f.RecEneabled = True
+        f.RecElemente(True)
         Return f
     End Function
 
@@ -131,11 +132,90 @@ Public Class LinksTests
     ''' <summary>Ends the link as the program finds a lost one: its keep-alive fails.</summary>
     Private Shared Sub Close(f As ixbeDex.Form1, peer As Peer)
         f.RecEneabled = False
+        f.RecElemente(False)
         peer.Dispose()
         UI.Pump(3, Function()
                        f.SendToServer("Player:KA")
                        Return Not f.LinkOK
                    End Function)
+    End Sub
+
+    ''' <summary>The queue link set as setup_lesen sets it from the iQM element, with no recorder.</summary>
+    Private Shared Function Queue(peer As Peer) As ixbeDex.Form1
+        Dim f = UI.Main()
+        Konfig.HttpServer.Checked = False
+        Konfig.RECIPadr.Text = ""
+        f.doNotPing = False
+        Konfig.CN.Text = "Desk1"
+        Konfig.iSSIPadr.Text = "127.0.0.1"
+        Konfig.iSSPort.Text = peer.Port
+        f.iQMLinkOK = False
+        f.iQMPingBoolean = False
+        f.iQMEneabled = True
+        f.iqmElemente(True)
+        Return f
+    End Function
+
+    ''' <summary>Lets the timer serve the queue link on its next tick (it does on every 5th).</summary>
+    Private Shared Function ServeQueue(f As ixbeDex.Form1, seconds As Double, condition As Func(Of Boolean)) As Boolean
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        Do
+            f.iQMKeepAlive = 4
+            If UI.Pump(1.1, condition) Then Return True
+        Loop While Date.Now < until
+        Return False
+    End Function
+
+    Private Shared Sub CloseQueue(f As ixbeDex.Form1, peer As Peer)
+        f.iQMEneabled = False
+        peer.Dispose()
+        UI.Pump(3, Function()
+                       f.iqmSendToServer("01SendData00")
+                       Return Not f.iQMLinkOK
+                   End Function)
+        ixbeDex.My.MyProject.Forms.RRliste.Hide()
+        f.iqmElemente(False)
+    End Sub
+
+    ''' <summary>Starts the remote-control server on a free port, as Form1_Load does when RCport is
+    ''' set and UseLH is on; gives the port.</summary>
+    Private Shared Function Remote(f As ixbeDex.Form1) As Integer
+        Dim free As New TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        f.RCportN = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
+        f.LocalHost = True
+        Dim t As New Thread(AddressOf f.RCListenToNewConnection) With {.IsBackground = True}
+        t.Start()
+        Return f.RCportN
+    End Function
+
+    ''' <summary>A request of another program on its own connection, as a browser sends it.</summary>
+    Private Shared Sub Command(port As Integer, ParamArray lines As String())
+        Using c As New TcpClient()
+            Dim tries As Integer = 0
+            Do
+                Try
+                    c.Connect("127.0.0.1", port)
+                Catch ex As SocketException When tries < 20
+                    tries += 1
+                    Thread.Sleep(100)
+                End Try
+            Loop Until c.Connected
+            Dim w As New StreamWriter(c.GetStream()) With {.NewLine = vbCrLf}
+            For Each l In lines
+                w.WriteLine(l)
+            Next
+            w.WriteLine("Host: 127.0.0.1")
+            w.WriteLine("Connection: keep-alive")
+            w.Flush()
+            UI.Pump(0.3)
+        End Using
+    End Sub
+
+    Private Shared Sub CloseRemote(f As ixbeDex.Form1)
+        GetType(ixbeDex.Form1).GetMethod("CloseAdapter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+        f.RCportN = 0
     End Sub
 
     <Fact>
@@ -236,6 +316,219 @@ Public Class LinksTests
                            Close(f, peer)
                        End Try
                    End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub QueueLinkShowsOpenRecallsBlinksAndOpensTheRecallListInItsPlace()
+        UI.Run(Sub()
+                   Using peer As New Peer()
+                       Dim f = Queue(peer)
+                       Dim list = ixbeDex.My.MyProject.Forms.RRliste
+                       Dim place As String = UI.Pfad.Replace("\", "/") & "iQMRRliste.txt"
+                       File.WriteAllLines(place, {"300", "200"})
+                       f.Docking = False
+                       Try
+                           Assert.True(ServeQueue(f, 10, Function() peer.Has("Desk1")), "connect")
+                           peer.Send("iQM:70011+49301111", "iQM:70013", "iQM:70021+49302222", "iQM:70023done",
+                                     "iQM:70031+49303333", "iQM:70033", "iQM:7000003")
+                           Assert.True(UI.Pump(5, Function() f.iQMablist.Text = "02"))
+                           Dim seen As New HashSet(Of Color)
+                           Assert.True(UI.Pump(5, Function()
+                                                      seen.Add(f.iQMLIst.BackColor)
+                                                      Return seen.Contains(Color.Red) AndAlso seen.Contains(Color.DimGray)
+                                                  End Function), "blinks")
+                           Assert.True(ServeQueue(f, 5, Function() peer.Has("01SendData03")), "keep-alive")
+                           f.iQMLIst.PerformClick()
+                           Assert.True(list.Visible)
+                           Assert.Equal(New Point(300, 200), list.Location)
+                           Assert.Equal(Color.GreenYellow, f.iQMlistLed.BackColor)
+                           Assert.True(UI.Pump(3, Function() peer.Has("70SendRecallList")), "list asked")
+                           Assert.Equal("+49303333", list.ListView1.Items(0).Text)
+                           list.Location = New Point(350, 250)
+                           f.iQMLIst.PerformClick()
+                           Assert.False(list.Visible)
+                           Assert.Equal({"350", "250"}, File.ReadAllLines(place).Select(Function(l) l.Trim()).ToArray())
+                           f.Docking = True
+                           f.iQMLIst.PerformClick()
+                           Assert.Equal(New Point(f.Location.X + f.Width, f.Location.Y), list.Location)
+                           f.iQMLIst.PerformClick()
+                       Finally
+                           f.Docking = False
+                           CloseQueue(f, peer)
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub RecallRowsGoToTheListInRingOrderAndOpenOnesAreCounted()
+        UI.Run(Sub()
+                   Using peer As New Peer()
+                       Dim f = Queue(peer)
+                       Dim items = ixbeDex.My.MyProject.Forms.RRliste.ListView1.Items
+                       Try
+                           Assert.True(ServeQueue(f, 10, Function() peer.Has("Desk1")), "connect")
+                           ' Row 1 open, row 2 done, row 3 empty, rows 19 and 20 open; start row 2.
+                           peer.Send("iQM:70011A", "iQM:70013", "iQM:70021B", "iQM:70023done", "iQM:70031", "iQM:70033",
+                                     "iQM:70191S", "iQM:70193", "iQM:70201T", "iQM:70203", "iQM:7000002")
+                           Assert.True(UI.Pump(5, Function() f.iQMablist.Text = "03" AndAlso items.Count = 20 AndAlso items(0).Text = "B"))
+                           Assert.Equal({"B", "A", "T", "S"}, Enumerable.Range(0, 4).Select(Function(i) items(i).Text).ToArray())
+                           Assert.Equal("done", items(0).SubItems(2).Text)
+                           Assert.Equal("", items(19).Text)
+                           Assert.Equal("03", f.iQMLIst.Tag)
+                       Finally
+                           CloseQueue(f, peer)
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub QueueLinkFailureClearsOnlyItsOwnFlags()
+        UI.Run(Sub()
+                   Dim free As New TcpListener(IPAddress.Loopback, 0)
+                   free.Start()
+                   Dim closed As String = CType(free.LocalEndpoint, IPEndPoint).Port.ToString()
+                   free.Stop()
+                   Dim f = UI.Main()
+                   Konfig.iSSIPadr.Text = "127.0.0.1"
+                   Konfig.iSSPort.Text = closed
+                   f.iQMLinkOK = False
+                   f.iQMPingBoolean = True
+                   f.PingBoolean = True      ' the recorder reachable, as its own ping found
+                   f.iQMEneabled = True
+                   Try
+                       Assert.True(ServeQueue(f, 5, Function() f.SysStatus.Text = "Link to iQM fails"))
+                       Assert.True(f.PingBoolean)
+                   Finally
+                       f.iQMEneabled = False
+                       f.PingBoolean = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub RemoteControlPlaysTheNamedTrackAndWorksThePlayer()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim mode As Boolean = f.JustPlayer
+                   Konfig.PlStorePath.Text = Store()
+                   f.StoreRoot = Konfig.PlStorePath.Text
+                   f.AFilter.Text = ""
+                   f.MoreUser.Visible = False
+                   Dim state = Function() CInt(f.MediaPlayer1.playState)
+                   Dim port As Integer = Remote(f)
+                   Try
+                       Command(port, "GET /IPLTRAC2024_05_14_0930_4711.I.200.wav HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 3), "TRAC")
+                       Assert.EndsWith("2024_05_14_0930_4711.I.200.wav", f.MediaPlayer1.URL)
+                       Command(port, "GET /IPLPAUS HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 2), "PAUS")
+                       Command(port, "GET /IPLPLAY HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 3), "PLAY")
+                       Command(port, "GET /IPLSTOP HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 1), "STOP")
+                       Command(port, "GET /IPLEJEC HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() f.NotifyIcon1.Text.EndsWith("No Track")), "EJEC")
+                   Finally
+                       CloseRemote(f)
+                       f.ButStop.PerformClick()
+                       f.JustPlayer = mode
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub RemoteCommandRepeatedTwiceInARowActsOnce()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim mode As Boolean = f.JustPlayer
+                   Konfig.PlStorePath.Text = Store()
+                   f.StoreRoot = Konfig.PlStorePath.Text
+                   f.AFilter.Text = ""
+                   f.MoreUser.Visible = False
+                   Dim state = Function() CInt(f.MediaPlayer1.playState)
+                   Dim port As Integer = Remote(f)
+                   Try
+                       Command(port, "GET /IPLTRAC2024_05_15_1012_4712.O.201.wav HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 3), "TRAC")
+                       Command(port, "GET /IPLPAUS HTTP/1.1", "GET /IPLPAUS HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 2), "PAUS")
+                       UI.Pump(2.5)
+                       Assert.Equal(2, state())
+                       Command(port, "GET /IPLPAUS HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 3), "third PAUS")
+                   Finally
+                       CloseRemote(f)
+                       f.ButStop.PerformClick()
+                       f.JustPlayer = mode
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Sub PlayerServerModeTakesPeriodsRecordingsDetailsAndContentFromTheServer()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim log As New List(Of String)
+                   Dim p As New Process() With {.StartInfo = New ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/bin/LinkServers.exe"),
+                                                                                   "-srv 0 """ & Store() & """ spw") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True}}
+                   AddHandler p.OutputDataReceived, Sub(o, e)
+                                                        SyncLock log
+                                                            If e.Data IsNot Nothing Then log.Add(e.Data)
+                                                        End SyncLock
+                                                    End Sub
+                   Dim has = Function(t As String)
+                                 SyncLock log
+                                     Return log.Any(Function(l) l.Contains(t))
+                                 End SyncLock
+                             End Function
+                   p.Start()
+                   p.BeginOutputReadLine()
+                   Dim mode As Boolean = f.JustPlayer, root As String = f.StoreRoot
+                   Try
+                       Assert.True(UI.Pump(10, Function() has("listening")))
+                       Dim port As String = log(0).Substring(log(0).LastIndexOf(":") + 1)
+                       ' As setup_lesen and Start_up set them for HttpServer on.
+                       Konfig.HttpServer.Checked = True
+                       Konfig.PlStorePath.Text = "\"
+                       Konfig.IPserver.Text = "127.0.0.1"
+                       Konfig.PortServer.Text = port
+                       f.rEneabled = True
+                       f.BeAslave = True
+                       f.HttpPassword = f.AESver("spw")
+                       f.StoreRoot = f.MySHD
+                       f.HttpView = True
+                       f.rLinkOK = False
+                       f.rKeepAlive = 5
+                       Assert.True(UI.Pump(10, Function() has("player server: connected")), "connect")
+                       f.Normlist.PerformClick()
+                       If Not f.showDirflag Then f.Normlist.PerformClick()
+                       Assert.True(has("password fits"))
+                       Assert.Contains("2024_05", f.Period.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+                       f.Period.SelectedIndex = f.Period.Items.IndexOf("2024_05")
+                       Assert.True(UI.Pump(5, Function() f.MainLog.Items.Count = 2), "recordings")
+                       f.LBschoen.SetSelected(0, True)
+                       f.ButPlay.PerformClick()
+                       Assert.True(UI.Pump(10, Function() CInt(f.MediaPlayer1.playState) = 3), "plays")
+                       Assert.StartsWith(f.MySHD, f.MediaPlayer1.URL)
+                       Assert.Equal(16044, New FileInfo(f.MediaPlayer1.URL.Replace("\", "/")).Length)
+                       Assert.True(has("Player:SI2024_05_14_0930_4711.I.200.wav") AndAlso has("Player:SX2024_05_14_0930_4711.I.200.xml"), "details")
+                       Assert.Equal("16", f.FDim.Text)
+                   Finally
+                       f.ButStop.PerformClick()
+                       f.rEneabled = False
+                       p.Kill()
+                       UI.Pump(3, Function()
+                                      f.rSendToServer("Player:KA")
+                                      Return Not f.rLinkOK
+                                  End Function)
+                       Konfig.HttpServer.Checked = False
+                       f.BeAslave = False
+                       f.HttpView = False
+                       f.StoreRoot = root
+                       f.JustPlayer = mode
+                   End Try
                End Sub)
     End Sub
 End Class
