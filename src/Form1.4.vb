@@ -71,7 +71,8 @@ Partial Public Class Form1
                                             ' with the equals sign kept. "IPL" directly followed
                                             ' by a space yields an empty command.
                                             InpMessage = Mid(InpMessage, 4, j - 4)
-                                            ' The track keeps the case it was sent in, as file names are case-sensitive here.
+                                            ' The track keeps the case it was sent in, as file
+                                            ' names are case-sensitive here.
                                             If Mid(InpMessage, 1, 4) = "TRAC" Then InpMessage = "TRAC" & Mid(Zeile, InStr(UCase(Zeile), "IPL") + 7, j - 8)
                                             ' An identical command straight after the last one
                                             ' only clears LastMessage. Repeats therefore
