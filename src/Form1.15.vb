@@ -177,16 +177,13 @@ Partial Public Class Form1
                 End If
             Else
                 ' The local file holds the note text first, then four SNAP lines, each ending in
-                ' CRLF. Output mode replaces the whole file.
+                ' CRLF, in the Windows code page. The whole file is replaced.
                 NoteDat = "SNAP0" & Format(Val(Auss1A.Tag), "00") & Format(Val(Auss1B.Tag), "00") & vbCrLf &
                              "SNAP1" & Format(Val(Auss2A.Tag), "00") & Format(Val(Auss2B.Tag), "00") & vbCrLf &
                              "SNAP2" & Format(Val(Auss3A.Tag), "00") & Format(Val(Auss3B.Tag), "00") & vbCrLf &
                               "SNAP3" & Format(Val(Auss4A.Tag), "00") & Format(Val(Auss4B.Tag), "00") & vbCrLf
                 NoteDat = NoteText.Text & vbCrLf & NoteDat
-                FileClose(2)
-                FileOpen(2, NoteDatei, OpenMode.Output)
-                Print(2, NoteDat)
-                FileClose(2)
+                My.Computer.FileSystem.WriteAllText(NoteDatei, NoteDat, False, System.Text.Encoding.GetEncoding(1252))
             End If
         Catch ex As Exception
             ' Write errors only show in the status bar; the user's text stays in NoteText.

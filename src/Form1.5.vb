@@ -381,7 +381,7 @@ Partial Public Class Form1
                 NoteDatei = Datei
                 f = New FileInfo(Datei)
                 If f.Exists = True Then
-                    Dim yr01 As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.Default)
+                    Dim yr01 As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.GetEncoding(1252))
                     'lines einzeln lesen
                     Do
                         ' In VB, Nothing compares equal to "", so the end-of-file Nothing is
@@ -450,7 +450,7 @@ Partial Public Class Form1
             Dim fc As ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(MyLNS)
             ' Only one file is deleted per call, so a list already over the limit shrinks by one
             ' each time.
-            If fc.Count > Val(Konfig.ShowLast.Text) Then
+            If fc.Count >= Val(Konfig.ShowLast.Text) Then
                 'mehr als 500 also löschen älteste
                 Dim di As New IO.DirectoryInfo(MyLNS)
                 Dim aryFi As IO.FileInfo() = di.GetFiles("*.*", SearchOption.AllDirectories)

@@ -1,0 +1,236 @@
+Imports System.Text
+Imports ixbeDex
+
+''' <summary>Jobs on recordings: note, last played, favourites, export, copy/move/delete, TAN, archive.
+''' Each test writes its own store, sets the settings as setup_lesen and Start_up set them, and works
+''' through the main window's controls.</summary>
+Public Class RecordsTests
+    Private Const Monat As String = "2024_05"
+    Private Const A As String = "2024_05_03_1015_201.I.0301"
+    Private Const B As String = "2024_05_07_0930_202.O.0402"
+    Private Shared ReadOnly Win As Encoding = Encoding.GetEncoding(1252)
+
+    Private Shared ReadOnly Property K As Konfig
+        Get
+            Return ixbeDex.My.MyProject.Forms.Konfig
+        End Get
+    End Property
+
+    ''' <summary>A fresh store holding the recordings, settings as setup_lesen/Start_up set them, and
+    ''' the month chosen in the normal list.</summary>
+    Private Shared Function Laden(f As Form1, ParamArray namen() As String) As String
+        Dim store = Path.Combine(UI.Home, "store" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
+        For Each d In {Monat, "FAV", "LOG", "TMP"}
+            Directory.CreateDirectory(store & d)
+        Next
+        For Each n In namen
+            Aufnahme(f, store & Monat & "/" & n)
+        Next
+        If f.GlimSearch.Top < f.LBschoen.Top + 100 Then f.GlimSearch.Top = f.LBschoen.Top + 200 ' until Form1.resx places it
+        K.PlStorePath.Text = store
+        f.StoreRoot = store
+        f.SysFAV = store & "FAV\"
+        f.PlayerLog = store & "LOG\PlayerLog.txt"
+        K.NoteEdit.Checked = True
+        f.PlessCDR.Tag = ""
+        f.TANtext.Text = ""
+        If f.Normlist.Tag = "1" And f.Normlist.FlatAppearance.BorderColor = f.MyColorON Then f.Normlist.PerformClick()
+        f.Normlist.PerformClick()
+        f.Period.SelectedItem = Monat
+        Return store
+    End Function
+
+    ''' <summary>One second of 8 kHz 16-bit audio, with its call record encrypted as the recorder does.</summary>
+    Private Shared Sub Aufnahme(f As Form1, stem As String, Optional zeit As String = Nothing)
+        Using w As New BinaryWriter(File.Create(stem & ".wav"))
+            w.Write(Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 16000) : w.Write(Encoding.ASCII.GetBytes("WAVEfmt "))
+            w.Write(16) : w.Write(1S) : w.Write(1S) : w.Write(8000) : w.Write(16000) : w.Write(2S) : w.Write(16S)
+            w.Write(Encoding.ASCII.GetBytes("data")) : w.Write(16000)
+            For i = 1 To 8000
+                w.Write(CShort(3000 * Math.Sin(i / 5)))
+            Next
+        End Using
+        Dim n = Path.GetFileName(stem)
+        If zeit Is Nothing Then zeit = Mid(n, 9, 2) & "." & Mid(n, 6, 2) & "." & Mid(n, 1, 4) & " " & Mid(n, 12, 2) & ":" & Mid(n, 14, 2) & ":00"
+        File.WriteAllText(stem & ".xml", f.AESver("<cdr><record><id>1</id><alert-duration>2</alert-duration><call-duration>1</call-duration><obj>Test</obj><time>" &
+            zeit & "</time><dir>i</dir><flow><e status=""co"" ep1_number=""201"" ep2_number=""0301""/></flow></record><summary><SecFN SecFN=""" & n &
+            ".wav""/><SecFL SecFL=""16044""/><SecFW SecFW=""" & File.GetLastWriteTime(stem & ".wav").ToString("dd.MM.yyyy HH:mm:ss") &
+            """/><SecFC SecFC=""""/></summary><Build Build=""10""/></cdr>"))
+    End Sub
+
+    ''' <summary>Selects the named recordings in the list, as a user clicks them.</summary>
+    Private Shared Sub Waehle(f As Form1, ParamArray namen() As String)
+        f.LBschoen.ClearSelected()
+        For Each n In namen
+            f.LBschoen.SetSelected(f.MainLog.Items.IndexOf(n & ".wav"), True)
+        Next
+    End Sub
+
+    Private Shared Function Liste(f As Form1) As String()
+        Return f.MainLog.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray()
+    End Function
+
+    ''' <summary>Plays the selected recording and waits until the player runs.</summary>
+    Private Shared Sub Spiele(f As Form1)
+        f.ButPlay.PerformClick()
+        Assert.True(UI.Pump(5, Function() f.MediaPlayer1.playState = WMPLib.WMPPlayState.wmppsPlaying), "plays " & f.SysStatus.Text)
+    End Sub
+
+    ''' <summary>Runs the action; a modal dialog it opens is answered as a user would, choosing the
+    ''' folder where one is given. Returns the captions of the dialogs seen.</summary>
+    Private Shared Function Dialog(f As Form1, action As Action, antwort As DialogResult, Optional ordner As String = Nothing) As List(Of String)
+        Dim gesehen As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each fo In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                       gesehen.Add(fo.Text)
+                                       If ordner IsNot Nothing Then f.FolderBrowserDialog1.SelectedPath = ordner
+                                       fo.DialogResult = antwort
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return gesehen
+    End Function
+
+    ''' <summary>Right-clicks the list and clicks the item of ActionCM, if the menu shows it.</summary>
+    Private Shared Function Menue(f As Form1, item As ToolStripItem) As Boolean
+        f.ActionCM.Show(f.LBschoen, New Point(5, 5))
+        UI.Pump(0.2)
+        If Not item.Visible Then f.ActionCM.Close() : Return False
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, item.Bounds.X + 5, item.Bounds.Y + 5, 0)
+        For Each m In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(m, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.ActionCM, {e})
+        Next
+        Return True
+    End Function
+
+    <Fact>
+    Sub NoteWithUmlautsAndMarksIsWrittenInTheWindowsCodePageAndReadBack()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim store = Laden(f, A)
+                   Waehle(f, A)
+                   Assert.True(f.EditNote.Visible)
+                   f.NoteText.Text = "Rückruf: Größe ändern"
+                   f.Auss2A.Tag = "12" : f.Auss2B.Tag = "34"
+                   f.EditNote.PerformClick()
+                   Assert.Equal(Win.GetBytes("Rückruf: Größe ändern" & vbCrLf & "SNAP00000" & vbCrLf & "SNAP11234" & vbCrLf & "SNAP20000" & vbCrLf & "SNAP30000" & vbCrLf),
+                                File.ReadAllBytes(store & Monat & "/" & A & ".txt"))
+                   f.NoteText.Text = "" : f.Auss2A.Tag = ""
+                   f.LBschoen.ClearSelected()
+                   Waehle(f, A)
+                   Assert.Equal("Rückruf: Größe ändern", f.NoteText.Text)
+                   Assert.Equal("12", f.Auss2A.Tag)
+                   Assert.Equal("00:34", f.Auss2B.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub PlayedRecordingIsNotedListedAndPlayedFromLastPlayed()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.ShowLast.Text = "5"
+                   f.StoreActivity = True
+                   For Each d In Directory.GetFiles(f.MyLNS) : File.Delete(d) : Next
+                   Dim store = Laden(f, A, B)
+                   Try
+                       Waehle(f, A)
+                       Spiele(f)
+                       f.EE.PerformClick()
+                       Assert.Equal(store & Monat & "\" & A & ".wav", File.ReadAllText(f.MyLNS & A & ".wav").TrimEnd())
+                       Assert.Contains("," & A & ".wav", File.ReadAllText(store & "LOG/PlayerLog.txt"))
+                       f.LastNR.PerformClick()
+                       Assert.Equal({A & ".wav"}, Liste(f))
+                       Waehle(f, A)
+                       Spiele(f)
+                       Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
+                   Finally
+                       f.EE.PerformClick()
+                       If f.LastPlay Then f.LastNR.PerformClick()
+                       f.StoreActivity = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub LastPlayedKeepsAtMostShowLastDroppingTheOldest()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.ShowLast.Text = "2"
+                   For Each d In Directory.GetFiles(f.MyLNS) : File.Delete(d) : Next
+                   Dim store = Laden(f, A)
+                   For Each n In {"2024_05_01_0800_203.I.0501", "2024_05_02_0800_204.I.0502"}
+                       File.WriteAllText(f.MyLNS & n & ".wav", store & Monat & "\" & n & ".wav" & vbCrLf)
+                   Next
+                   File.SetLastWriteTime(f.MyLNS & "2024_05_01_0800_203.I.0501.wav", Now.AddHours(-1))
+                   File.SetLastWriteTime(f.MyLNS & "2024_05_02_0800_204.I.0502.wav", Now.AddHours(-2))
+                   Waehle(f, A)
+                   Spiele(f)
+                   f.EE.PerformClick()
+                   Assert.Equal({"2024_05_01_0800_203.I.0501.wav", A & ".wav"}, Directory.GetFiles(f.MyLNS).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub FavouritesAreMarkedListedCopiedToPublicAndPlayed()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.MarkPersonal.Checked = True
+                   K.PublicMark.Checked = True
+                   For Each d In Directory.GetFiles(f.MyFAV) : File.Delete(d) : Next
+                   Dim store = Laden(f, A, B)
+                   Try
+                       Waehle(f, A)
+                       Spiele(f)
+                       f.SMyFavList.PerformClick()
+                       f.SSysFlist.PerformClick()
+                       f.EE.PerformClick()
+                       Waehle(f, B)
+                       Spiele(f)
+                       f.SMyFavList.PerformClick()
+                       f.EE.PerformClick()
+                       Assert.Equal(B & ".wav", File.ReadAllText(f.MyFAV & B & ".wav").TrimEnd())
+                       Assert.Equal({A & ".wav"}, Directory.GetFiles(store & "FAV").Select(Function(p) Path.GetFileName(p)))
+                       f.MyFavList.PerformClick()
+                       Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
+                       Waehle(f, B)
+                       f.CopyMyToSys.PerformClick()
+                       Assert.True(File.Exists(store & "FAV/" & B & ".wav"))
+                       f.SysFlist.PerformClick()
+                       Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
+                       Waehle(f, A)
+                       Spiele(f)
+                       Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
+                   Finally
+                       f.EE.PerformClick()
+                       If f.FavPlay Then f.SysFlist.PerformClick()
+                       K.MarkPersonal.Checked = False
+                       K.PublicMark.Checked = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ExportCopiesThePlayingRecordingWithItsCallRecord()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AllowDecrCopy.Checked = True
+                   Dim store = Laden(f, A)
+                   Dim ziel = Directory.CreateDirectory(store & "export").FullName
+                   Try
+                       Waehle(f, A)
+                       Spiele(f)
+                       Assert.Equal({"Browse For Folder"}, Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, ziel))
+                       Assert.Equal(File.ReadAllBytes(store & Monat & "/" & A & ".wav"), File.ReadAllBytes(ziel & "/" & A & ".wav"))
+                       Dim cdr = File.ReadAllText(ziel & "/" & A & ".txt")
+                       Assert.Contains("<time>03.05.2024 10:15:00</time>", cdr)
+                       Assert.DoesNotContain("SecFN", cdr)
+                   Finally
+                       f.EE.PerformClick()
+                       K.AllowDecrCopy.Checked = False
+                   End Try
+               End Sub)
+    End Sub
+End Class
