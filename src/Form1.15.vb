@@ -378,6 +378,7 @@ Partial Public Class Form1
                 BrowseDir.Text = BrowseDtmp
                 RadioClick("Normlist")
                 Normlist.Visible = True
+                Normlist.Tag = ""
                 Normlist.PerformClick()
 
             End If

@@ -258,7 +258,7 @@ Partial Public Class Form1
             'zurückheckseln, da bei Anrufumleitungen mehrere TAN
             If InStr(Url001, "T") > 0 Then
                 Try
-                    t = CLng(Mid(Url001, InStr(Url001, "T") + 7, 10)).ToString
+                    t = CLng(Mid(Url001, InStr(Url001, "T") + 1, 6)).ToString
                 Catch ex As Exception
                     t = ""
                 End Try

@@ -233,4 +233,182 @@ Public Class RecordsTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Sub CopyOfAllMarkedRecordingsTakesTheirCompanionsAndIsLogged()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AlCopy.Checked = True
+                   K.RecManLog.Checked = True
+                   Dim store = Laden(f, A, B)
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   Dim ziel = Directory.CreateDirectory(store & "kopie").FullName
+                   Try
+                       f.MLmall.PerformClick()
+                       Assert.Equal(2, f.MainLog.SelectedItems.Count)
+                       Dialog(f, Sub() Assert.True(Menue(f, f.MLcopy1)), DialogResult.OK, ziel)
+                       Assert.Equal({A & ".txt", A & ".wav", A & ".xml", B & ".wav", B & ".xml"}, Directory.GetFiles(ziel).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                       Assert.Equal(5, Directory.GetFiles(store & Monat).Length)
+                       Assert.Equal(2, File.ReadAllLines(store & "TMP/iREC_Player_Log.txt").Count(Function(l) l.Contains(" COPY record ")))
+                   Finally
+                       If f.MLmall.Tag IsNot Nothing Then f.MLmall.PerformClick()
+                       K.RecManLog.Checked = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub CopyIntoAFolderThatHoldsTheRecordingKeepsItAndSaysSo()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AlCopy.Checked = True
+                   Dim store = Laden(f, A)
+                   Dim ziel = Directory.CreateDirectory(store & "kopie").FullName
+                   File.WriteAllText(ziel & "/" & A & ".wav", "alt")
+                   Waehle(f, A)
+                   Assert.Equal({"Browse For Folder", "Error: File exist!"}, Dialog(f, Sub() Menue(f, f.MLcopy1), DialogResult.OK, ziel))
+                   Assert.Equal("alt", File.ReadAllText(ziel & "/" & A & ".wav"))
+                   Assert.False(File.Exists(ziel & "/" & A & ".xml"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub MoveTakesTheRecordingWithItsCompanionsOutOfTheStore()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AllCutOut.Checked = True
+                   Dim store = Laden(f, A, B)
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   Dim ziel = Directory.CreateDirectory(store & "weg").FullName
+                   Waehle(f, A)
+                   Dialog(f, Sub() Assert.True(Menue(f, f.MLauss1)), DialogResult.OK, ziel)
+                   Assert.Equal({A & ".txt", A & ".wav", A & ".xml"}, Directory.GetFiles(ziel).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                   Assert.Equal({B & ".wav", B & ".xml"}, Directory.GetFiles(store & Monat).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                   Assert.Equal({B & ".wav"}, Liste(f))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub DeleteAfterConfirmationRemovesTheRecordingWithItsCompanions()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AlDelete.Checked = True
+                   K.DelOR.Checked = True
+                   K.RecManLog.Checked = True
+                   Dim store = Laden(f, A, B)
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   Try
+                       Waehle(f, A)
+                       Assert.Equal({"WARNING!"}, Dialog(f, Sub() Assert.True(Menue(f, f.MLdel1)), DialogResult.Yes))
+                       Assert.Equal({B & ".wav", B & ".xml"}, Directory.GetFiles(store & Monat).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                       Assert.Equal({B & ".wav"}, Liste(f))
+                       Assert.Contains(" DELETE record ", File.ReadAllText(store & "TMP/iREC_Player_Log.txt"))
+                   Finally
+                       K.RecManLog.Checked = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub DeleteAndMoveAreNotOfferedWhenTheSettingsForbidThem()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   K.AlDelete.Checked = False
+                   K.AllCutOut.Checked = False
+                   K.AlCopy.Checked = True
+                   Dim store = Laden(f, A)
+                   Waehle(f, A)
+                   Assert.False(Menue(f, f.MLdel1))
+                   Assert.False(Menue(f, f.MLauss1))
+                   Assert.True(f.MLcopy1.Available)
+                   Assert.Equal(2, Directory.GetFiles(store & Monat).Length)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub TanRenamesTheSelectedRecordingAndTheTanFilterFindsIt()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   f.TanSupport = True
+                   Dim store = Laden(f, A, B)
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   Try
+                       Waehle(f, A)
+                       f.TANtext.Text = "123456"
+                       f.StoreTAN.PerformClick()
+                       Assert.True(File.Exists(store & Monat & "/" & A & "T123456.wav"))
+                       Assert.Equal({A & "T123456.wav"}, Liste(f))
+                       Waehle(f, A & "T123456")
+                       Assert.Equal("Notiz", f.NoteText.Text)
+                   Finally
+                       f.TANtext.Text = ""
+                       f.TanSupport = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub TanOfTheWrongLengthIsRefused()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   f.TanSupport = True
+                   Dim store = Laden(f, A)
+                   Try
+                       Waehle(f, A)
+                       f.TANtext.Text = "12345"
+                       f.StoreTAN.PerformClick()
+                       Assert.Equal("", f.TANtext.Text)
+                       Assert.True(File.Exists(store & Monat & "/" & A & ".wav"))
+                   Finally
+                       f.TanSupport = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ManiStatusDoubleClickReDatesRecordingsByTheirCallRecord()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim store = Laden(f)
+                   Aufnahme(f, store & Monat & "/" & A, "04.06.2024 10:15:00")
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   f.Period.SelectedItem = Nothing
+                   f.Period.SelectedItem = Monat
+                   GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.ManiStatus, {EventArgs.Empty})
+                   Dim neu = "2024_06_04" & Mid(A, 11)
+                   Assert.Equal({neu & ".txt", neu & ".wav", neu & ".xml"}, Directory.GetFiles(store & "2024_06").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                   Assert.Empty(Directory.GetFiles(store & Monat))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ArchiveBrowsesTheBackupPathAndLeavingPutsTheNormalListBack()
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim store = Path.Combine(UI.Home, "backup" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
+                   Directory.CreateDirectory(store)
+                   Aufnahme(f, store & "2023_11_20_1400_205.I.0601")
+                   K.BUPath.Text = store
+                   f.AllowBackup = True
+                   Dim vorher = f.StoreRTtmp
+                   Laden(f, A)
+                   Try
+                       f.Archiv.PerformClick()
+                       Assert.Equal(store, f.BrowseDir.Text)
+                       f.Period.SelectedItem = "2023"
+                       Assert.Equal({"2023_11_20_1400_205.I.0601.wav"}, Liste(f))
+                       Waehle(f, "2023_11_20_1400_205.I.0601")
+                       Spiele(f)
+                       Assert.EndsWith("2023_11_20_1400_205.I.0601.wav", f.MediaPlayer1.URL)
+                       f.EE.PerformClick()
+                       f.Archiv.PerformClick()
+                       Assert.False(f.ArchievEin)
+                       Assert.Equal({A & ".wav"}, Liste(f))
+                   Finally
+                       f.EE.PerformClick()
+                       f.AllowBackup = False
+                       If f.ArchievEin Then f.Normlist.Tag = "" : f.Normlist.PerformClick()
+                       f.StoreRTtmp = vorher
+                   End Try
+               End Sub)
+    End Sub
 End Class
