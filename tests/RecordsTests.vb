@@ -32,7 +32,7 @@ Public Class RecordsTests
         f.SysFAV = store & "FAV\"
         f.PlayerLog = store & "LOG\PlayerLog.txt"
         K.NoteEdit.Checked = True
-        f.PlessCDR.Tag = ""
+        f.PlessCDR.Tag = "" ' record details shown, as PlessCDR toggles them
         f.TANtext.Text = ""
         If f.Normlist.Tag = "1" And f.Normlist.FlatAppearance.BorderColor = f.MyColorON Then f.Normlist.PerformClick()
         f.Normlist.PerformClick()
@@ -119,7 +119,6 @@ Public Class RecordsTests
                    Assert.Equal(Win.GetBytes("Rückruf: Größe ändern" & vbCrLf & "SNAP00000" & vbCrLf & "SNAP11234" & vbCrLf & "SNAP20000" & vbCrLf & "SNAP30000" & vbCrLf),
                                 File.ReadAllBytes(store & Monat & "/" & A & ".txt"))
                    f.NoteText.Text = "" : f.Auss2A.Tag = ""
-                   f.LBschoen.ClearSelected()
                    Waehle(f, A)
                    Assert.Equal("Rückruf: Größe ändern", f.NoteText.Text)
                    Assert.Equal("12", f.Auss2A.Tag)
