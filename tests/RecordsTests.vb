@@ -26,7 +26,6 @@ Public Class RecordsTests
         For Each n In namen
             Aufnahme(f, store & Monat & "/" & n)
         Next
-        If f.GlimSearch.Top < f.LBschoen.Top + 100 Then f.GlimSearch.Top = f.LBschoen.Top + 200 ' until Form1.resx places it
         K.PlStorePath.Text = store
         f.StoreRoot = store
         f.SysFAV = store & "FAV\"
