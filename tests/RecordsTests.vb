@@ -16,6 +16,38 @@ Public Class RecordsTests
         End Get
     End Property
 
+    ''' <summary>Runs a test on the main window; afterwards the player is ejected and the settings,
+    ''' fields and list mode the test changed are put back as the other tests found them.</summary>
+    Private Shared Sub Pruefe(test As Action(Of Form1))
+        UI.Run(Sub()
+                   Dim f = UI.Main()
+                   Dim boxes = {K.NoteEdit, K.MarkPersonal, K.PublicMark, K.AllowDecrCopy, K.AlCopy, K.AlDelete, K.AllCutOut, K.DelOR, K.RecManLog}
+                   Dim war = boxes.Select(Function(b) b.Checked).ToArray()
+                   Dim texte = {K.ShowLast.Text, K.BUPath.Text, K.PlStorePath.Text}
+                   Dim felder = {f.StoreRoot, f.SysFAV, f.PlayerLog, f.StoreRTtmp}
+                   Dim flags = {f.StoreActivity, f.TanSupport, f.AllowBackup}
+                   Try
+                       test(f)
+                   Finally
+                       f.EE.PerformClick()
+                       If f.ArchievEin Then f.Archiv.PerformClick()
+                       If f.MLmall.Tag IsNot Nothing Then f.MLmall.PerformClick()
+                       For i = 0 To boxes.Length - 1 : boxes(i).Checked = war(i) : Next
+                       K.ShowLast.Text = texte(0) : K.BUPath.Text = texte(1) : K.PlStorePath.Text = texte(2)
+                       f.StoreRoot = felder(0) : f.SysFAV = felder(1) : f.PlayerLog = felder(2) : f.StoreRTtmp = felder(3)
+                       f.StoreActivity = flags(0) : f.TanSupport = flags(1) : f.AllowBackup = flags(2)
+                       f.TANtext.Text = ""
+                       Normalliste(f)
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>Clicks the normal list on, as from any other list mode.</summary>
+    Private Shared Sub Normalliste(f As Form1)
+        If f.Normlist.Tag = "1" And f.Normlist.FlatAppearance.BorderColor = f.MyColorON Then f.Normlist.PerformClick()
+        f.Normlist.PerformClick()
+    End Sub
+
     ''' <summary>A fresh store holding the recordings, settings as setup_lesen/Start_up set them, and
     ''' the month chosen in the normal list.</summary>
     Private Shared Function Laden(f As Form1, ParamArray namen() As String) As String
@@ -32,9 +64,8 @@ Public Class RecordsTests
         f.PlayerLog = store & "LOG\PlayerLog.txt"
         K.NoteEdit.Checked = True
         f.PlessCDR.Tag = "" ' record details shown, as PlessCDR toggles them
-        f.TANtext.Text = ""
-        If f.Normlist.Tag = "1" And f.Normlist.FlatAppearance.BorderColor = f.MyColorON Then f.Normlist.PerformClick()
-        f.Normlist.PerformClick()
+        f.AFilter.Text = "" : f.BFilter.Text = "" : f.TagFilter.Text = "" : f.TANtext.Text = "" : f.IOdir = "*" : f.formatTyp = 0 ' no filters
+        Normalliste(f)
         f.Period.SelectedItem = Monat
         Return store
     End Function
@@ -107,8 +138,7 @@ Public Class RecordsTests
 
     <Fact>
     Sub NoteWithUmlautsAndMarksIsWrittenInTheWindowsCodePageAndReadBack()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    Dim store = Laden(f, A)
                    Waehle(f, A)
                    Assert.True(f.EditNote.Visible)
@@ -127,35 +157,27 @@ Public Class RecordsTests
 
     <Fact>
     Sub PlayedRecordingIsNotedListedAndPlayedFromLastPlayed()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.ShowLast.Text = "5"
                    f.StoreActivity = True
                    For Each d In Directory.GetFiles(f.MyLNS) : File.Delete(d) : Next
                    Dim store = Laden(f, A, B)
-                   Try
-                       Waehle(f, A)
-                       Spiele(f)
-                       f.EE.PerformClick()
-                       Assert.Equal(store & Monat & "\" & A & ".wav", File.ReadAllText(f.MyLNS & A & ".wav").TrimEnd())
-                       Assert.Contains("," & A & ".wav", File.ReadAllText(store & "LOG/PlayerLog.txt"))
-                       f.LastNR.PerformClick()
-                       Assert.Equal({A & ".wav"}, Liste(f))
-                       Waehle(f, A)
-                       Spiele(f)
-                       Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
-                   Finally
-                       f.EE.PerformClick()
-                       If f.LastPlay Then f.LastNR.PerformClick()
-                       f.StoreActivity = False
-                   End Try
+                   Waehle(f, A)
+                   Spiele(f)
+                   f.EE.PerformClick()
+                   Assert.Equal(store & Monat & "\" & A & ".wav", File.ReadAllText(f.MyLNS & A & ".wav").TrimEnd())
+                   Assert.Contains("," & A & ".wav", File.ReadAllText(store & "LOG/PlayerLog.txt"))
+                   f.LastNR.PerformClick()
+                   Assert.Equal({A & ".wav"}, Liste(f))
+                   Waehle(f, A)
+                   Spiele(f)
+                   Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
                End Sub)
     End Sub
 
     <Fact>
     Sub LastPlayedKeepsAtMostShowLastDroppingTheOldest()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.ShowLast.Text = "2"
                    For Each d In Directory.GetFiles(f.MyLNS) : File.Delete(d) : Next
                    Dim store = Laden(f, A)
@@ -166,98 +188,77 @@ Public Class RecordsTests
                    File.SetLastWriteTime(f.MyLNS & "2024_05_02_0800_204.I.0502.wav", Now.AddHours(-2))
                    Waehle(f, A)
                    Spiele(f)
-                   f.EE.PerformClick()
                    Assert.Equal({"2024_05_01_0800_203.I.0501.wav", A & ".wav"}, Directory.GetFiles(f.MyLNS).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
                End Sub)
     End Sub
 
     <Fact>
     Sub FavouritesAreMarkedListedCopiedToPublicAndPlayed()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.MarkPersonal.Checked = True
                    K.PublicMark.Checked = True
                    For Each d In Directory.GetFiles(f.MyFAV) : File.Delete(d) : Next
                    Dim store = Laden(f, A, B)
-                   Try
-                       Waehle(f, A)
-                       Spiele(f)
-                       f.SMyFavList.PerformClick()
-                       f.SSysFlist.PerformClick()
-                       f.EE.PerformClick()
-                       Waehle(f, B)
-                       Spiele(f)
-                       f.SMyFavList.PerformClick()
-                       f.EE.PerformClick()
-                       Assert.Equal(B & ".wav", File.ReadAllText(f.MyFAV & B & ".wav").TrimEnd())
-                       Assert.Equal({A & ".wav"}, Directory.GetFiles(store & "FAV").Select(Function(p) Path.GetFileName(p)))
-                       f.MyFavList.PerformClick()
-                       Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
-                       Waehle(f, B)
-                       f.CopyMyToSys.PerformClick()
-                       Assert.True(File.Exists(store & "FAV/" & B & ".wav"))
-                       f.SysFlist.PerformClick()
-                       Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
-                       Waehle(f, A)
-                       Spiele(f)
-                       Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
-                   Finally
-                       f.EE.PerformClick()
-                       If f.FavPlay Then f.SysFlist.PerformClick()
-                       K.MarkPersonal.Checked = False
-                       K.PublicMark.Checked = False
-                   End Try
+                   Waehle(f, A)
+                   Spiele(f)
+                   f.SMyFavList.PerformClick()
+                   f.SSysFlist.PerformClick()
+                   f.EE.PerformClick()
+                   Waehle(f, B)
+                   Spiele(f)
+                   f.SMyFavList.PerformClick()
+                   f.EE.PerformClick()
+                   Assert.Equal(B & ".wav", File.ReadAllText(f.MyFAV & B & ".wav").TrimEnd())
+                   Assert.Equal({A & ".wav"}, Directory.GetFiles(store & "FAV").Select(Function(p) Path.GetFileName(p)))
+                   f.MyFavList.PerformClick()
+                   Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
+                   Waehle(f, B)
+                   f.CopyMyToSys.PerformClick()
+                   Assert.True(File.Exists(store & "FAV/" & B & ".wav"))
+                   f.SysFlist.PerformClick()
+                   Assert.Equal({A & ".wav", B & ".wav"}, Liste(f))
+                   Waehle(f, A)
+                   Spiele(f)
+                   Assert.EndsWith(A & ".wav", f.MediaPlayer1.URL)
                End Sub)
     End Sub
 
     <Fact>
     Sub ExportCopiesThePlayingRecordingWithItsCallRecord()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AllowDecrCopy.Checked = True
                    Dim store = Laden(f, A)
                    Dim ziel = Directory.CreateDirectory(store & "export").FullName
-                   Try
-                       Waehle(f, A)
-                       Spiele(f)
-                       Assert.Equal({"Browse For Folder"}, Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, ziel))
-                       Assert.Equal(File.ReadAllBytes(store & Monat & "/" & A & ".wav"), File.ReadAllBytes(ziel & "/" & A & ".wav"))
-                       Dim cdr = File.ReadAllText(ziel & "/" & A & ".txt")
-                       Assert.Contains("<time>03.05.2024 10:15:00</time>", cdr)
-                       Assert.DoesNotContain("SecFN", cdr)
-                   Finally
-                       f.EE.PerformClick()
-                       K.AllowDecrCopy.Checked = False
-                   End Try
+                   Waehle(f, A)
+                   Spiele(f)
+                   Assert.Equal({"Browse For Folder"}, Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, ziel))
+                   Assert.Equal(File.ReadAllBytes(store & Monat & "/" & A & ".wav"), File.ReadAllBytes(ziel & "/" & A & ".wav"))
+                   Dim cdr = File.ReadAllText(ziel & "/" & A & ".txt")
+                   Assert.Contains("<time>03.05.2024 10:15:00</time>", cdr)
+                   Assert.DoesNotContain("SecFN", cdr)
                End Sub)
     End Sub
+
     <Fact>
     Sub CopyOfAllMarkedRecordingsTakesTheirCompanionsAndIsLogged()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AlCopy.Checked = True
                    K.RecManLog.Checked = True
                    Dim store = Laden(f, A, B)
                    File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
                    Dim ziel = Directory.CreateDirectory(store & "kopie").FullName
-                   Try
-                       f.MLmall.PerformClick()
-                       Assert.Equal(2, f.MainLog.SelectedItems.Count)
-                       Dialog(f, Sub() Assert.True(Menue(f, f.MLcopy1)), DialogResult.OK, ziel)
-                       Assert.Equal({A & ".txt", A & ".wav", A & ".xml", B & ".wav", B & ".xml"}, Directory.GetFiles(ziel).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
-                       Assert.Equal(5, Directory.GetFiles(store & Monat).Length)
-                       Assert.Equal(2, File.ReadAllLines(store & "TMP/iREC_Player_Log.txt").Count(Function(l) l.Contains(" COPY record ")))
-                   Finally
-                       If f.MLmall.Tag IsNot Nothing Then f.MLmall.PerformClick()
-                       K.RecManLog.Checked = False
-                   End Try
+                   f.MLmall.PerformClick()
+                   Assert.Equal(2, f.MainLog.SelectedItems.Count)
+                   Dialog(f, Sub() Assert.True(Menue(f, f.MLcopy1)), DialogResult.OK, ziel)
+                   Assert.Equal({A & ".txt", A & ".wav", A & ".xml", B & ".wav", B & ".xml"}, Directory.GetFiles(ziel).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                   Assert.Equal(5, Directory.GetFiles(store & Monat).Length)
+                   Assert.Equal(2, File.ReadAllLines(store & "TMP/iREC_Player_Log.txt").Count(Function(l) l.Contains(" COPY record ")))
                End Sub)
     End Sub
 
     <Fact>
     Sub CopyIntoAFolderThatHoldsTheRecordingKeepsItAndSaysSo()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AlCopy.Checked = True
                    Dim store = Laden(f, A)
                    Dim ziel = Directory.CreateDirectory(store & "kopie").FullName
@@ -271,8 +272,7 @@ Public Class RecordsTests
 
     <Fact>
     Sub MoveTakesTheRecordingWithItsCompanionsOutOfTheStore()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AllCutOut.Checked = True
                    Dim store = Laden(f, A, B)
                    File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
@@ -287,29 +287,23 @@ Public Class RecordsTests
 
     <Fact>
     Sub DeleteAfterConfirmationRemovesTheRecordingWithItsCompanions()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AlDelete.Checked = True
                    K.DelOR.Checked = True
                    K.RecManLog.Checked = True
                    Dim store = Laden(f, A, B)
                    File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
-                   Try
-                       Waehle(f, A)
-                       Assert.Equal({"WARNING!"}, Dialog(f, Sub() Assert.True(Menue(f, f.MLdel1)), DialogResult.Yes))
-                       Assert.Equal({B & ".wav", B & ".xml"}, Directory.GetFiles(store & Monat).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
-                       Assert.Equal({B & ".wav"}, Liste(f))
-                       Assert.Contains(" DELETE record ", File.ReadAllText(store & "TMP/iREC_Player_Log.txt"))
-                   Finally
-                       K.RecManLog.Checked = False
-                   End Try
+                   Waehle(f, A)
+                   Assert.Equal({"WARNING!"}, Dialog(f, Sub() Assert.True(Menue(f, f.MLdel1)), DialogResult.Yes))
+                   Assert.Equal({B & ".wav", B & ".xml"}, Directory.GetFiles(store & Monat).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
+                   Assert.Equal({B & ".wav"}, Liste(f))
+                   Assert.Contains(" DELETE record ", File.ReadAllText(store & "TMP/iREC_Player_Log.txt"))
                End Sub)
     End Sub
 
     <Fact>
     Sub DeleteAndMoveAreNotOfferedWhenTheSettingsForbidThem()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    K.AlDelete.Checked = False
                    K.AllCutOut.Checked = False
                    K.AlCopy.Checked = True
@@ -324,48 +318,36 @@ Public Class RecordsTests
 
     <Fact>
     Sub TanRenamesTheSelectedRecordingAndTheTanFilterFindsIt()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    f.TanSupport = True
                    Dim store = Laden(f, A, B)
                    File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
-                   Try
-                       Waehle(f, A)
-                       f.TANtext.Text = "123456"
-                       f.StoreTAN.PerformClick()
-                       Assert.True(File.Exists(store & Monat & "/" & A & "T123456.wav"))
-                       Assert.Equal({A & "T123456.wav"}, Liste(f))
-                       Waehle(f, A & "T123456")
-                       Assert.Equal("Notiz", f.NoteText.Text)
-                   Finally
-                       f.TANtext.Text = ""
-                       f.TanSupport = False
-                   End Try
+                   Waehle(f, A)
+                   f.TANtext.Text = "123456"
+                   f.StoreTAN.PerformClick()
+                   Assert.True(File.Exists(store & Monat & "/" & A & "T123456.wav"))
+                   Assert.Equal({A & "T123456.wav"}, Liste(f))
+                   Waehle(f, A & "T123456")
+                   Assert.Equal("Notiz", f.NoteText.Text)
                End Sub)
     End Sub
 
     <Fact>
     Sub TanOfTheWrongLengthIsRefused()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    f.TanSupport = True
                    Dim store = Laden(f, A)
-                   Try
-                       Waehle(f, A)
-                       f.TANtext.Text = "12345"
-                       f.StoreTAN.PerformClick()
-                       Assert.Equal("", f.TANtext.Text)
-                       Assert.True(File.Exists(store & Monat & "/" & A & ".wav"))
-                   Finally
-                       f.TanSupport = False
-                   End Try
+                   Waehle(f, A)
+                   f.TANtext.Text = "12345"
+                   f.StoreTAN.PerformClick()
+                   Assert.Equal("", f.TANtext.Text)
+                   Assert.True(File.Exists(store & Monat & "/" & A & ".wav"))
                End Sub)
     End Sub
 
     <Fact>
     Sub ManiStatusDoubleClickReDatesRecordingsByTheirCallRecord()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
+        Pruefe(Sub(f)
                    Dim store = Laden(f)
                    Aufnahme(f, store & Monat & "/" & A, "04.06.2024 10:15:00")
                    File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
@@ -380,33 +362,24 @@ Public Class RecordsTests
 
     <Fact>
     Sub ArchiveBrowsesTheBackupPathAndLeavingPutsTheNormalListBack()
-        UI.Run(Sub()
-                   Dim f = UI.Main()
-                   Dim store = Path.Combine(UI.Home, "backup" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
-                   Directory.CreateDirectory(store)
-                   Aufnahme(f, store & "2023_11_20_1400_205.I.0601")
-                   K.BUPath.Text = store
+        Pruefe(Sub(f)
+                   Dim backup = Path.Combine(UI.Home, "backup" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
+                   Directory.CreateDirectory(backup)
+                   Aufnahme(f, backup & "2023_11_20_1400_205.I.0601")
+                   K.BUPath.Text = backup
                    f.AllowBackup = True
-                   Dim vorher = f.StoreRTtmp
                    Laden(f, A)
-                   Try
-                       f.Archiv.PerformClick()
-                       Assert.Equal(store, f.BrowseDir.Text)
-                       f.Period.SelectedItem = "2023"
-                       Assert.Equal({"2023_11_20_1400_205.I.0601.wav"}, Liste(f))
-                       Waehle(f, "2023_11_20_1400_205.I.0601")
-                       Spiele(f)
-                       Assert.EndsWith("2023_11_20_1400_205.I.0601.wav", f.MediaPlayer1.URL)
-                       f.EE.PerformClick()
-                       f.Archiv.PerformClick()
-                       Assert.False(f.ArchievEin)
-                       Assert.Equal({A & ".wav"}, Liste(f))
-                   Finally
-                       f.EE.PerformClick()
-                       f.AllowBackup = False
-                       If f.ArchievEin Then f.Normlist.Tag = "" : f.Normlist.PerformClick()
-                       f.StoreRTtmp = vorher
-                   End Try
+                   f.Archiv.PerformClick()
+                   Assert.Equal(backup, f.BrowseDir.Text)
+                   f.Period.SelectedItem = "2023"
+                   Assert.Equal({"2023_11_20_1400_205.I.0601.wav"}, Liste(f))
+                   Waehle(f, "2023_11_20_1400_205.I.0601")
+                   Spiele(f)
+                   Assert.EndsWith("2023_11_20_1400_205.I.0601.wav", f.MediaPlayer1.URL)
+                   f.EE.PerformClick()
+                   f.Archiv.PerformClick()
+                   Assert.False(f.ArchievEin)
+                   Assert.Equal({A & ".wav"}, Liste(f))
                End Sub)
     End Sub
 End Class
