@@ -502,6 +502,7 @@ Public Class LinksTests
                        f.rLinkOK = False
                        f.rKeepAlive = 5
                        Assert.True(UI.Pump(10, Function() has("player server: connected")), "connect")
+                       f.AFilter.Text = "" : f.BFilter.Text = "" : f.TagFilter.Text = "" : f.IOdir = "*" : f.formatTyp = 0
                        f.Normlist.PerformClick()
                        If Not f.showDirflag Then f.Normlist.PerformClick()
                        Assert.True(has("password fits"))

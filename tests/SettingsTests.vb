@@ -32,7 +32,7 @@ Public Class SettingsTests
                        f.UserSchluessel = ""
                        K.setup_lesen()
                        f.UserSchluessel = K.DecKey.Text
-                       K.Hide()
+                       If K.Visible Then K.ExitNoSave.PerformClick()     ' as the user leaves it: the main window's timers run again
                        If before Is Nothing Then File.Delete(SetupFile) Else File.WriteAllBytes(SetupFile, before)
                        f.UserLock = False
                        f.Deckel.Visible = False

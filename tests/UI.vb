@@ -8,6 +8,7 @@ Imports System.Threading
 Friend Module UI
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private uiThread As Thread
+    Private stuck As Boolean
     Friend ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "ixbeDex.Tests." & Process.GetCurrentProcess().Id)
 
     ''' <summary>Runs the action on the UI thread and waits for it; its exception is the test's.</summary>
@@ -21,6 +22,7 @@ Friend Module UI
                 uiThread.Start()
             End If
         End SyncLock
+        If stuck Then Throw New TimeoutException("UI thread still busy with an earlier test")
         Dim failure As Exception = Nothing
         Using done As New ManualResetEventSlim()
             work.Add(Sub()
@@ -32,7 +34,10 @@ Friend Module UI
                              done.Set()
                          End Try
                      End Sub)
-            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI thread did not finish")
+            If Not done.Wait(TimeSpan.FromMinutes(2)) Then
+                stuck = True
+                Throw New TimeoutException("UI thread did not finish")
+            End If
         End Using
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
