@@ -2,6 +2,18 @@ Imports System.Collections.Concurrent
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("ixbeDex.Tests.FixedOrder", "ixbeDex.Tests")>
+
+''' <summary>All tests share the program's one main window, as a user's session does, so the test
+''' classes run in one fixed order: start and layout first, the links last.</summary>
+Public Class FixedOrder
+    Implements Xunit.ITestCollectionOrderer
+    Private Shared ReadOnly Order As String() = {"StartTests", "LayoutTests", "PcapTests", "RecordsTests", "PlayTests", "SettingsTests", "LinksTests"}
+
+    Public Function OrderTestCollections(collections As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements Xunit.ITestCollectionOrderer.OrderTestCollections
+        Return collections.OrderBy(Function(c) Array.FindIndex(Order, Function(n) c.DisplayName.EndsWith("." & n)))
+    End Function
+End Class
 
 ''' <summary>Runs test code on one STA thread, where the program's default forms live as they do in
 ''' the program, with the settings folder (ApplicationData) in a fresh temporary folder.</summary>
