@@ -301,9 +301,7 @@ Partial Public Class Form1
                 Dim v() As String
                 v = System.IO.Directory.GetFiles(ActPath)
                 Dim vFiles() As String = Array.FindAll(v, AddressOf br2.IsName)
-                Dim ll As Integer
                 ' Only the file name is listed, cut at 188 characters.
-                ll = Len(BrowseDir.Text) + 1
                 For br = 0 To vFiles.Count - 1
                     vFiles(br) = Mid(Path.GetFileName(vFiles(br)), 1, 188)
                 Next
