@@ -474,9 +474,12 @@ Partial Public Class Form1
             End If
             ' Indices are copied one to one, so LBschoen and MainLog must hold the same items in
             ' the same order. Under Mono the bound MainLog selects row 0 again when its selection
-            ' is cleared away from row 0, so it is cleared a second time.
+            ' is cleared away from row 0, so it is cleared a second time, unheard, so that row 0 is
+            ' not shown or requested from the player server in between.
+            RemoveHandler MainLog.SelectedIndexChanged, AddressOf MainLog_SelectedIndexChanged
             MainLog.ClearSelected()
             MainLog.ClearSelected()
+            AddHandler MainLog.SelectedIndexChanged, AddressOf MainLog_SelectedIndexChanged
             Dim I As Integer
             For I = 0 To LBschoen.SelectedItems.Count - 1
                 MainLog.SelectedIndex = LBschoen.SelectedIndices.Item(I)

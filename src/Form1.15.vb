@@ -211,6 +211,7 @@ Partial Public Class Form1
             ' Moving the volume slider ends any mute state.
             SMyVol = False
             MuteSwitch = False
+            MediaPlayer1.settings.mute = False
             ButMute.BackgroundImage = My.Resources.Lautsp
         Catch ex As Exception
             Meldung("Error " & Err.Number.ToString & " in Volume Track", True)

@@ -62,16 +62,13 @@ Partial Public Class Form1
         Call Aufzu()
     End Sub
     ''' <summary>
-    ''' Sets Mydecriptfile to the playable path, or to an empty string when AESnoGo is set or
-    ''' anything fails; callers must check for empty.
+    ''' Sets Mydecriptfile to the playable path, or to an empty string when anything fails;
+    ''' callers must check for empty. A recording that cannot be decrypted sets AESnoGo and
+    ''' leaves no copy.
     ''' </summary>
     Private Sub Audioentschl(ByVal MyEncodet As String, ByVal orgurl As String)
         Try
-            If AESnoGo = True Then
-                Mydecriptfile = ""
-                SysStatus.Text = ""
-                Exit Sub
-            End If
+            AESnoGo = False
             ' A copy already present under myREC is reused as it is, so AESent runs only once per
             ' recording.
             If My.Computer.FileSystem.FileExists(myREC & orgurl) Then
@@ -87,11 +84,12 @@ Partial Public Class Form1
 
             mytext = My.Computer.FileSystem.ReadAllText(MyEncodet)
             mytext = AESent(mytext)
+            Mydecriptfile = myREC & orgurl
+            If AESnoGo = True Then Exit Sub
             ' The AESent result is written back through the Windows ANSI code page 1252, which
             ' gives each character back as the one byte it was made from.
             Dim bytes() As Byte = Encoding.GetEncoding(1252).GetBytes(mytext)
             My.Computer.FileSystem.WriteAllBytes(myREC & orgurl, bytes, False)
-            Mydecriptfile = myREC & orgurl
             SysStatus.Text = ""
             Application.DoEvents()
         Catch ex As Exception
@@ -543,7 +541,6 @@ Partial Public Class Form1
             If LastPlay Then
                 Call RadioClick("Normlist")
                 LastPlay = False
-                PerioTmp = Periode
                 Call JustSwitch()
                 If Konfig.AllCutOut.Checked Then
                     MLauss1.Visible = True
@@ -564,13 +561,14 @@ Partial Public Class Form1
                 End If
 
             Else
-                LastPlay = True
                 LabMark.Text = ""
                 ' The list modes exclude one another. PerformClick toggles the other mode off
                 ' through its own handler, which also calls BrowseRecords, so the list can reload
                 ' more than once.
                 If mFavPlay Then MyFavList.PerformClick()
                 If FavPlay Then SysFlist.PerformClick()
+                LastPlay = True
+                PerioTmp = Periode
                 Call RadioClick("LastNR")
                 MLauss1.Visible = False
                 MLcopy1.Visible = False

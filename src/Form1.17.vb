@@ -52,6 +52,7 @@ Partial Public Class Form1
 
                 RadioClick("SysFlist")
                 FavPlay = True
+                PerioTmp = Periode
 
                 LabMark.Text = ""
                 SysFlist.FlatAppearance.BorderColor = MyColorON
@@ -616,10 +617,9 @@ Partial Public Class Form1
                         ' Drops the text from "<SecFN" up to "<Build Build" and keeps at most 2000
                         ' characters from "<Build Build" on. Nothing is written unless both
                         ' markers are found.
-                        MyXMLString = Mid(MyXMLString, 1, XML1 - 1) + Mid(MyXMLString, XML2, 2000)
                         ' The append flag is set, so an existing file of that name is extended
                         ' rather than replaced.
-                        My.Computer.FileSystem.WriteAllText(FolderBrowserDialog1.SelectedPath + "\" + XMLFileName, MyXMLString, True)
+                        My.Computer.FileSystem.WriteAllText(FolderBrowserDialog1.SelectedPath + "\" + XMLFileName, Mid(MyXMLString, 1, XML1 - 1) + Mid(MyXMLString, XML2, 2000), True)
                     End If
                 End If
             End If

@@ -215,6 +215,7 @@ Partial Public Class Form1
             IOdir = "I"
             IOin.Tag = "I"
             ' Only one direction can be active, so the out button is drawn grey.
+            IOout.Tag = ""
             IOout.BackgroundImage = My.Resources.hoerer_grau_out
             IOin.BackgroundImage = My.Resources.hoerer_gruen_IN
         End If
@@ -246,6 +247,7 @@ Partial Public Class Form1
             IOdir = "O"
             IOout.Tag = "O"
             ' Only one direction can be active, so the in button is drawn grey.
+            IOin.Tag = ""
             IOin.BackgroundImage = My.Resources.hoerer_grau_in
             IOout.BackgroundImage = My.Resources.hoerer_gruen_out
         End If

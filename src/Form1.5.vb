@@ -34,6 +34,9 @@ Partial Public Class Form1
             Dim fi As FileInfo
             Dim nenner As String
             TrackTime = 0
+            ' The favourite and last-played lists hold recordings of any month: each is found in
+            ' its own, named by the first seven characters, as BrowseTrack takes it.
+            If LastPlay Or mFavPlay Or FavPlay Then Periode = Mid(OrgUrl.Text, 1, 7)
 
             'hier prüfen ob Name passt : xml player
             If HttpView = True Then
@@ -241,6 +244,12 @@ Partial Public Class Form1
             Dim Note As String
             Dim i As Integer
             Dim t As String
+            ' Changed marks are saved first, with the note text, into the note file of the
+            ' recording they were set on; a recording without a call record has none.
+            If SnapFlag And NoteDatei <> "" Then NoteSchreiben()
+            SnapFlag = False
+            NoteDatei = ""
+            MyXMLString = ""
 
             'pruefen ob Tan 6 stellen sonst leer, sowie Uhrzeit
             Try
@@ -363,11 +372,6 @@ Partial Public Class Form1
             Dim sn As Integer
             Dim f As FileInfo
             Dim ReadNext As String
-            'hier eine mini note oder überschreiben zu non snap
-            If SnapFlag Then
-                SnapFlag = False
-                NoteSchreiben()
-            End If
             'hier vor der neusortierung alle aktuellen notes speichern
             SnapLed()
             'SNAP contents aktualisieren

@@ -202,7 +202,7 @@ Partial Public Class Form1
     ''' <param name="MyFile2conv">Die zu konvertierende Datei</param>
     ''' <param name="PKstatus">Info, ob konvertiert werden konnte oder gescheitert ist.</param>
     ''' <remarks></remarks>
-    Public Sub Konvert(ByVal MyFile2conv As String, ByVal PKstatus As Boolean)
+    Public Sub Konvert(ByVal MyFile2conv As String, ByRef PKstatus As Boolean)
         Dim prcs As New Process
         Dim exec As String = Pfad & "pcap2wav.exe"
         Dim WAVFile As String = Mid(MyFile2conv, 1, InStr(MyFile2conv, ".pcap")) & "wav"

@@ -407,6 +407,9 @@ Partial Public Class Form1
             BrowseRecords()
         End If
     End Sub
+    Private Sub S_Monat_SelectedIndexChanged(sender As Object, e As EventArgs) Handles S_Monat.SelectedIndexChanged
+        BrowseRecords()
+    End Sub
 
     Private Sub Period_MouseHover(sender As Object, e As EventArgs) Handles Period.MouseHover
         Cursor.Current = System.Windows.Forms.Cursors.Hand

@@ -138,7 +138,7 @@ Namespace Global.AxWMPLib
                         Dim rate As Integer = rates(rateIndex) >> If(version = 3, 0, If(version = 2, 1, 2))
                         Dim kbps As Integer = If(version = 3, bitrates1(bitIndex), bitrates2(bitIndex))
                         Dim samples As Integer = If(version = 3, 1152, 576)
-                        Dim length As Integer = samples \ 8 * kbps * 1000 \ rate + ((b(p + 2) >> 1) And 1)
+                        Dim length As Integer = (samples \ 8) * kbps * 1000 \ rate + ((b(p + 2) >> 1) And 1)
                         seconds += samples / rate
                         p += Math.Max(length, 1)
                         Continue While
