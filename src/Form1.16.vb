@@ -541,6 +541,7 @@ Partial Public Class Form1
             If LastPlay Then
                 Call RadioClick("Normlist")
                 LastPlay = False
+                PerioTmp = Periode
                 Call JustSwitch()
                 If Konfig.AllCutOut.Checked Then
                     MLauss1.Visible = True
@@ -561,14 +562,13 @@ Partial Public Class Form1
                 End If
 
             Else
+                LastPlay = True
                 LabMark.Text = ""
                 ' The list modes exclude one another. PerformClick toggles the other mode off
                 ' through its own handler, which also calls BrowseRecords, so the list can reload
                 ' more than once.
                 If mFavPlay Then MyFavList.PerformClick()
                 If FavPlay Then SysFlist.PerformClick()
-                LastPlay = True
-                PerioTmp = Periode
                 Call RadioClick("LastNR")
                 MLauss1.Visible = False
                 MLcopy1.Visible = False

@@ -52,7 +52,6 @@ Partial Public Class Form1
 
                 RadioClick("SysFlist")
                 FavPlay = True
-                PerioTmp = Periode
 
                 LabMark.Text = ""
                 SysFlist.FlatAppearance.BorderColor = MyColorON

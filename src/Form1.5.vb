@@ -34,9 +34,6 @@ Partial Public Class Form1
             Dim fi As FileInfo
             Dim nenner As String
             TrackTime = 0
-            ' The favourite and last-played lists hold recordings of any month: each is found in
-            ' its own, named by the first seven characters, as BrowseTrack takes it.
-            If LastPlay Or mFavPlay Or FavPlay Then Periode = Mid(OrgUrl.Text, 1, 7)
 
             'hier prüfen ob Name passt : xml player
             If HttpView = True Then
@@ -207,7 +204,7 @@ Partial Public Class Form1
                     End If
                     Http_Anfrage("SI", OrgUrl.Text)
                 Else
-                    t = StoreRoot & Periode & "\" & OrgUrl.Text
+                    t = StoreRoot & OrgPeriode() & "\" & OrgUrl.Text
                     If My.Computer.FileSystem.FileExists(t) = True Then
                         fi = My.Computer.FileSystem.GetFileInfo(t)
                         SecFN = fi.Name
@@ -236,6 +233,16 @@ Partial Public Class Form1
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The month folder of the recording in OrgUrl. The favourite and last-played lists hold
+    ''' recordings of any month, each in the month of its first seven characters, as BrowseTrack
+    ''' takes it; the other lists show the month of Periode.
+    ''' </summary>
+    Private Function OrgPeriode() As String
+        If LastPlay Or mFavPlay Or FavPlay Then Return Mid(OrgUrl.Text, 1, 7)
+        Return Periode
+    End Function
 
     Private Sub XMLabfragen()
         'xml file decoder agent
@@ -295,7 +302,7 @@ Partial Public Class Form1
                 ElseIf HttpView = True Then
                     t = MySHD & Mid(Url001, 1, i) & "xml"
                 Else
-                    t = StoreRoot & Periode & "\" & Mid(Url001, 1, i) & "xml"
+                    t = StoreRoot & OrgPeriode() & "\" & Mid(Url001, 1, i) & "xml"
                 End If
             Else
                 Exit Sub

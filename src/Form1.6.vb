@@ -82,7 +82,7 @@ Partial Public Class Form1
                             If HttpView = True Then
                                 ResourceURL = MySHD & OrgUrl.Text
                             Else
-                                ResourceURL = PlayerDrive & Konfig.PlStorePath.Text & Periode & "\" & OrgUrl.Text
+                                ResourceURL = PlayerDrive & Konfig.PlStorePath.Text & OrgPeriode() & "\" & OrgUrl.Text
                             End If
                         End If
                     End If

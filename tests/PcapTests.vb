@@ -71,15 +71,40 @@ Public Class PcapTests
                            f.EE.PerformClick()
                            Assert.False(File.Exists(f.myREC & name))
                        Next
-                       PlayTrack(f, "2024_05_17_1031_100.I.201.wav")
-                       Assert.True(f.AESnoGo)
-                       Assert.Equal("", f.MediaPlayer1.URL)
+                       ' With the wrong key it is refused on every try and leaves no copy.
+                       For Each attempt In {1, 2}
+                           PlayTrack(f, "2024_05_17_1031_100.I.201.wav")
+                           Assert.True(f.AESnoGo)
+                           Assert.Equal("", f.MediaPlayer1.URL)
+                           Assert.False(File.Exists(f.myREC & "2024_05_17_1031_100.I.201.wav"))
+                       Next
                        ' A plain recording after it plays from its own place.
                        PlayTrack(f, "2024_05_17_1033_100.I.203.wav")
                        Assert.Equal(rec("2024_05_17_1033_100.I.203.wav"), f.MediaPlayer1.URL.Replace("\", "/"))
+                       f.UserSchluessel = "other"
+                       PlayTrack(f, "2024_05_17_1031_100.I.201.wav")
+                       Assert.Equal(audio, File.ReadAllBytes(f.MediaPlayer1.URL))
                    Finally
                        f.EE.PerformClick()
                        f.UserSchluessel = ""
+                       restore()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub PcapThatCannotBeConvertedIsNotPlayed()
+        Dim store As String = NewFolder("badpcap") & "/"
+        Directory.CreateDirectory(store & "2024_05")
+        File.WriteAllText(store & "2024_05/2024_05_17_1040_100.I.205.pcap", "INVITE sip:205" & New String("x"c, 2000))
+        UI.Run(Sub()
+                   Dim f = Started()
+                   Dim restore As Action = UseStore(f, store)
+                   Try
+                       PlayTrack(f, "2024_05_17_1040_100.I.205.pcap")
+                       Assert.Equal("", f.MediaPlayer1.URL)
+                   Finally
+                       f.EE.PerformClick()
                        restore()
                    End Try
                End Sub)

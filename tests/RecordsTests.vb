@@ -227,7 +227,8 @@ Public Class RecordsTests
     Sub ExportCopiesThePlayingRecordingWithItsCallRecord()
         Pruefe(Sub(f)
                    K.AllowDecrCopy.Checked = True
-                   Dim store = Laden(f, A)
+                   Dim store = Laden(f, A, B)
+                   File.Delete(store & Monat & "/" & B & ".xml")
                    Dim ziel = Directory.CreateDirectory(store & "export").FullName
                    Waehle(f, A)
                    Spiele(f)
@@ -236,6 +237,75 @@ Public Class RecordsTests
                    Dim cdr = File.ReadAllText(ziel & "/" & A & ".txt")
                    Assert.Contains("<time>03.05.2024 10:15:00</time>", cdr)
                    Assert.DoesNotContain("SecFN", cdr)
+                   ' Again into another folder: the call record goes with it again.
+                   Dim zweit = Directory.CreateDirectory(store & "export2").FullName
+                   Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, zweit)
+                   Assert.Equal(cdr, File.ReadAllText(zweit & "/" & A & ".txt"))
+                   ' A recording without a call record goes without one.
+                   f.EE.PerformClick()
+                   Waehle(f, B)
+                   Spiele(f)
+                   Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, ziel)
+                   Assert.True(File.Exists(ziel & "/" & B & ".wav"))
+                   Assert.False(File.Exists(ziel & "/" & B & ".txt"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ChangedMarksAreSavedWithTheNoteOfTheirOwnRecording()
+        Pruefe(Sub(f)
+                   Dim store = Laden(f, A, B)
+                   File.Delete(store & Monat & "/" & B & ".xml")
+                   File.WriteAllText(store & Monat & "/" & A & ".txt", "Notiz" & vbCrLf)
+                   ' The recordings last one second: each is paused as soon as it plays.
+                   Dim pause = Sub(n As String)
+                                   Assert.True(UI.Pump(3, Function() f.MediaPlayer1.URL.EndsWith(n & ".wav") AndAlso f.MediaPlayer1.playState = WMPLib.WMPPlayState.wmppsPlaying))
+                                   f.ButPlay.PerformClick()
+                               End Sub
+                   Waehle(f, A, B)
+                   Spiele(f)
+                   pause(A)
+                   f.AussB1.PerformClick()
+                   f.ButPlay.PerformClick() ' play on
+                   Assert.StartsWith("Notiz" & vbCrLf & "SNAP0", File.ReadAllText(store & Monat & "/" & A & ".txt", Win))
+                   pause(A)
+                   f.NextRecord.PerformClick()
+                   pause(B)
+                   Assert.Equal("no note possible", f.NoteText.Text)
+                   f.AussB1.PerformClick()
+                   f.PrevRecord.PerformClick()
+                   Assert.True(UI.Pump(3, Function() f.MediaPlayer1.URL.EndsWith(A & ".wav")))
+                   Assert.Equal("Notiz", f.NoteText.Text)
+                   Assert.StartsWith("Notiz" & vbCrLf, File.ReadAllText(store & Monat & "/" & A & ".txt", Win))
+                   Assert.False(File.Exists(store & Monat & "/" & B & ".txt"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub FavouritesAndLastPlayedPlayFromTheirOwnMonth()
+        Pruefe(Sub(f)
+                   K.MarkPersonal.Checked = True
+                   K.PublicMark.Checked = True
+                   K.ShowLast.Text = "5"
+                   Dim store = Laden(f, A)
+                   Const Juni As String = "2024_06_02_1100_207.I.0701"
+                   Directory.CreateDirectory(store & "2024_06")
+                   Aufnahme(f, store & "2024_06/" & Juni)
+                   File.WriteAllText(store & "2024_06/" & Juni & ".txt", "Juni" & vbCrLf)
+                   For Each d In Directory.GetFiles(f.MyFAV).Concat(Directory.GetFiles(f.MyLNS)) : File.Delete(d) : Next
+                   File.WriteAllText(f.MyFAV & Juni & ".wav", Juni & ".wav" & vbCrLf)
+                   File.WriteAllText(store & "FAV/" & Juni & ".wav", Juni & ".wav" & vbCrLf)
+                   File.WriteAllText(f.MyLNS & Juni & ".wav", store & "2024_06\" & Juni & ".wav" & vbCrLf)
+                   For Each knopf In {f.MyFavList, f.SysFlist, f.LastNR}
+                       knopf.PerformClick()
+                       Waehle(f, Juni)
+                       Assert.Equal("Juni", f.NoteText.Text)
+                       Spiele(f)
+                       Assert.Equal(store & "2024_06\" & Juni & ".wav", f.MediaPlayer1.URL)
+                       f.EE.PerformClick()
+                       knopf.PerformClick()
+                       Assert.Equal({Monat, Monat}, {f.Periode, f.Period.Text})
+                   Next
                End Sub)
     End Sub
 
@@ -366,12 +436,15 @@ Public Class RecordsTests
                    Dim backup = Path.Combine(UI.Home, "backup" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
                    Directory.CreateDirectory(backup)
                    Aufnahme(f, backup & "2023_11_20_1400_205.I.0601")
+                   Aufnahme(f, backup & "2023_12_01_0900_206.I.0602")
                    K.BUPath.Text = backup
                    f.AllowBackup = True
                    Laden(f, A)
                    f.Archiv.PerformClick()
                    Assert.Equal(backup, f.BrowseDir.Text)
                    f.Period.SelectedItem = "2023"
+                   Assert.Equal(2, Liste(f).Length)
+                   f.S_Monat.SelectedItem = "11"
                    Assert.Equal({"2023_11_20_1400_205.I.0601.wav"}, Liste(f))
                    Waehle(f, "2023_11_20_1400_205.I.0601")
                    Spiele(f)

@@ -179,6 +179,7 @@ Public Class SettingsTests
                  Assert.True(f.Deckel.Visible)
                  f.UserSperre.PerformClick()
                  Assert.True(f.PWTB.Visible)
+                 Assert.Equal("*"c, f.PWTB.PasswordChar)
                  Enter(f.PWTB, "falsch")
                  Assert.True(f.UserLock)
                  Assert.True(f.Deckel.Visible)
@@ -230,6 +231,8 @@ Public Class SettingsTests
                        f.TagFilter.Text = "07"
                        f.Looping1.PerformClick()
                        Dim loopOn = f.Looping1.Tag
+                       f.IOout.PerformClick()
+                       f.IOin.PerformClick()
                        exitSteps()
                        f.Volsumme2.Value = 90
                        f.TagFilter.Text = ""
@@ -238,11 +241,13 @@ Public Class SettingsTests
                        Assert.Equal(37, f.Volsumme2.Value)
                        Assert.Equal("07", f.TagFilter.Text)
                        Assert.Equal(loopOn, f.Looping1.Tag)
+                       Assert.Equal("I", f.IOdir)
                        Assert.Equal({f.Location.X.ToString(), f.Location.Y.ToString()}, File.ReadAllLines(UI.Pfad & "PlayerPos.txt").Select(Function(l) l.Trim()).ToArray())
                    Finally
                        f.Volsumme2.Value = volume
                        f.TagFilter.Text = tagFilter
                        If f.Looping1.Tag <> looping Then f.Looping1.PerformClick()
+                       If f.IOdir = "I" Then f.IOin.PerformClick()
                        If before Is Nothing Then File.Delete(userFile) Else File.WriteAllBytes(userFile, before)
                    End Try
                End Sub)
