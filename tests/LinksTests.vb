@@ -518,11 +518,12 @@ Public Class LinksTests
                        Assert.Equal("16", f.FDim.Text)
                        ' A double-click on row 1 plays row 1, and asks for no details of row 0.
                        f.EE.PerformClick()
+                       f.LBschoen.ClearSelected()
+                       f.LBschoen.SetSelected(1, True)
                        SyncLock log
                            log.Clear()
                        End SyncLock
-                       f.LBschoen.ClearSelected()
-                       f.LBschoen.SetSelected(1, True)
+                       f.LBschoen_SelectedIndexChanged(f.LBschoen, EventArgs.Empty) ' the first click on the selected row
                        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.LBschoen, {EventArgs.Empty})
                        Assert.True(UI.Pump(10, Function() f.MediaPlayer1.URL.EndsWith("2024_05_15_1012_4712.O.201.wav")), "row 1 plays")
                        Assert.False(has("Player:SI2024_05_14_0930_4711.I.200.wav"))
