@@ -85,7 +85,7 @@ Partial Public Class Form1
             mytext = My.Computer.FileSystem.ReadAllText(MyEncodet)
             mytext = AESent(mytext)
             Mydecriptfile = myREC & orgurl
-            If AESnoGo = True Then Exit Sub
+            If AESnoGo = True Then SysStatus.Text = "" : Exit Sub
             ' The AESent result is written back through the Windows ANSI code page 1252, which
             ' gives each character back as the one byte it was made from.
             Dim bytes() As Byte = Encoding.GetEncoding(1252).GetBytes(mytext)
