@@ -156,6 +156,7 @@ Partial Public Class Form1
                 End If
             Else
                 SysStatus.Text = "Link to Record Server fails"
+                rLinkOK = False
             End If
 
             Me.Cursor = Cursors.Default
@@ -248,6 +249,7 @@ Partial Public Class Form1
                 End If
             Else
                 SysStatus.Text = "Link to Recorder fails"
+                LinkOK = False
             End If
 
             Me.Cursor = Cursors.Default
@@ -347,6 +349,7 @@ Partial Public Class Form1
 
             Else
                 SysStatus.Text = "Ping to iQM fails"
+                iQMLinkOK = False
             End If
 
         Catch ex As Exception
@@ -386,9 +389,9 @@ Partial Public Class Form1
         'Listen procedure Recorder must be the same as in recorder (Future Buffer)
         '***********************************************************************************
         Try
-            ' EndOfStream blocks until data arrives or the peer closes. A read error ends the loop
-            ' and this thread, which cannot be restarted, so the next connect uses the next thread
-            ' slot.
+            ' EndOfStream blocks until data arrives or the peer closes. A closed stream or a read
+            ' error ends the loop and this thread, which cannot be restarted, so the next connect
+            ' uses the next thread slot.
             While rclient.Connected
                 If Not rstreamr.EndOfStream Then
                     ' This runs on a background thread. Invoke runs the add on the UI thread,
@@ -397,6 +400,8 @@ Partial Public Class Form1
                     ' Each received line stops htttpTimeOut, so the timer can elapse only if it is
                     ' enabled again and no line follows.
                     htttpTimeOut.Enabled = False
+                Else
+                    Throw New EndOfStreamException()
                 End If
             End While
         Catch ex As Exception
@@ -412,11 +417,13 @@ Partial Public Class Form1
         'Listen procedure Recorder must be the same as in recorder (Future Buffer)
         '***********************************************************************************
         Try
-            ' Any read error leaves the loop for good and flags the link down. A new listener
-            ' comes only from the next slot in ServerConnect.
+            ' A closed stream or any read error leaves the loop for good and flags the link down. A
+            ' new listener comes only from the next slot in ServerConnect.
             While client.Connected
                 If Not streamr.EndOfStream Then
                     Me.Invoke(New DAddItem(AddressOf AddItem), New Object() {streamr.ReadLine()})
+                Else
+                    Throw New EndOfStreamException()
                 End If
             End While
         Catch ex As Exception
@@ -435,17 +442,22 @@ Partial Public Class Form1
         '***********************************************************************************
 
         While iQMclient.Connected
-            ' The Try sits inside the loop, so a read error marks the iQM link down but the loop
-            ' keeps running while the client reports Connected.
+            ' A closed stream or a read error marks the iQM link down, shows it on the UI thread
+            ' and ends this thread.
             Try
                 If Not iQMstreamr.EndOfStream Then
                     Me.Invoke(New IAddItem(AddressOf iQMAddItem), New Object() {iQMstreamr.ReadLine()})
+                Else
+                    Throw New EndOfStreamException()
                 End If
             Catch ex As Exception
                 iQMLinkOK = False
                 iQMlinkDown()
-                iQMLinkLed.BackColor = Color.Red
-                iQMLink.ForeColor = Color.Red
+                Me.BeginInvoke(Sub()
+                                   iQMLinkLed.BackColor = Color.Red
+                                   iQMLink.ForeColor = Color.Red
+                               End Sub)
+                Exit While
             End Try
         End While
 

@@ -308,13 +308,14 @@ Partial Public Class Form1
                             End If
 
                             ' Removal happens even while NoRecCred is set, so after a rejected
-                            ' password every line is dropped unread, TRAC and PLAY included. If a
-                            ' line throws, the Catch skips this removal and the same line is tried
-                            ' again on the next tick.
+                            ' password every line is dropped unread, TRAC and PLAY included. A line
+                            ' that throws is dropped in the Catch, and the next tick goes on with
+                            ' the rest.
                             Arbeitsbuffer.Items.RemoveAt(0)
                         Loop Until Arbeitsbuffer.Items.Count < 1
                     End If
                 Catch ex As Exception
+                    If Arbeitsbuffer.Items.Count > 0 Then Arbeitsbuffer.Items.RemoveAt(0)
                 End Try
 
             End If

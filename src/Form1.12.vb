@@ -97,7 +97,10 @@ Partial Public Class Form1
                             SecFC = RTrim(Mid(rArbeitsbuffer.Items.Item(0), 38, 20))
                             SecFN = RTrim(Mid(rArbeitsbuffer.Items.Item(0), 58, 200))
                         ElseIf Code = "SF" Then   'Message from Recorder to GUI
+                            ' The message answers a file request in place of the file, so the
+                            ' wait for it ends.
                             SysStatus.Text = Mid(rArbeitsbuffer.Items.Item(0), 8, 100)
+                            FileTrans = False
                         ElseIf Code = "SP" Then 'Check for Right Password from Recorder server
                             If Mid(rArbeitsbuffer.Items.Item(0), 8, 3) = "NOK" Then
                                 ' Once set, every further line is discarded at the top of the
@@ -399,8 +402,8 @@ Partial Public Class Form1
             Quelle = Ziel
             xmlFile = New XmlDocument()
             xmlFile.Load(Quelle)
-            ' A summary lacking any of the four nodes makes this throw. The error is swallowed
-            ' and nothing is saved.
+            ' A summary lacking any of the four nodes makes this throw. Nothing is saved, and the
+            ' error goes on to the event log below.
             Try
                 listOfSingleProperty = xmlFile.GetElementsByTagName("summary")
                 For Each cnode In listOfSingleProperty
@@ -415,9 +418,10 @@ Partial Public Class Form1
                 Next
                 xmlFile.Save(Quelle)
             Catch ex As Exception
+                Throw
             End Try
         Catch ex As Exception
-            ' Load failures, such as a missing file, only go to the event log under Pfad.
+            ' Load and save failures, such as a missing file, only go to the event log under Pfad.
             If Err.Number <> 0 Then
                 'if file not exist
                 FileOpen(99, Pfad & "iRecorder_Event_Log.txt", OpenMode.Append, OpenAccess.ReadWrite, OpenShare.Default, -1)
@@ -499,7 +503,7 @@ Partial Public Class Form1
                         Else
                             Quelle = BrowseDir.Text & "\" + MainLog.SelectedItems.Item(i - 1).ToString
                         End If
-                        If (LinkOK = False) And Konfig.DelOR.Checked = False Then
+                        If (JustPlayer = False) And (LinkOK = False) And Konfig.DelOR.Checked = False Then
                             result = MsgBox("No connection to Recorder - Delete not possibile", MsgBoxStyle.OkOnly, "WARNING!")
                             Exit For
                         End If

@@ -215,10 +215,7 @@ Partial Public Class Form1
         Select Case SnapPointer
             Case 0
 
-                ' Only slot 0 also moves B to the new A position. The other slots keep their old
-                ' B.
                 Auss1A.Tag = RecPosition2.Value.ToString
-                Auss1B.Tag = RecPosition2.Value.ToString
             Case 1
                 Auss2A.Tag = RecPosition2.Value.ToString
             Case 2

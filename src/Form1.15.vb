@@ -44,10 +44,10 @@ Partial Public Class Form1
             If My.Computer.FileSystem.FileExists(Pfad & "iQMRRliste.txt") Then
                 FileClose(88)
                 FileOpen(88, Pfad & "iQMRRliste.txt", OpenMode.Input)
-                ' Val returns 0 for text that is not a number, so an empty or damaged file puts
-                ' the list at 0,0.
-                X1 = Val(LineInput(88))
-                Y1 = Val(LineInput(88))
+                ' Val returns 0 for text that is not a number, and a missing line leaves 0, so an
+                ' empty or damaged file puts the list at 0,0.
+                If Not EOF(88) Then X1 = Val(LineInput(88))
+                If Not EOF(88) Then Y1 = Val(LineInput(88))
                 FileClose(88)
                 ' Only the upper edge is limited: a saved X of 2500 with SchirmMaxX 1920 becomes
                 ' 1820, 100 pixels inside the limit.
@@ -385,6 +385,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
+            Meldung("Error " & Err.Number.ToString & " in Archive", True)
         End Try
 
     End Sub
@@ -435,7 +436,7 @@ Partial Public Class Form1
                 PressPlay()
             End If
         Catch ex As Exception
-
+            Meldung("Error " & Err.Number.ToString & " in Next Track", True)
         End Try
     End Sub
 
@@ -461,7 +462,7 @@ Partial Public Class Form1
                 PressPlay()
             End If
         Catch ex As Exception
-
+            Meldung("Error " & Err.Number.ToString & " in Previous Track", True)
         End Try
     End Sub
 
@@ -612,6 +613,7 @@ Partial Public Class Form1
                 AussALL.BackgroundImage = My.Resources.LoopEin01
             Else
                 DoAllLoop = False
+                AussALL.FlatAppearance.BorderColor = Color.DarkGray
                 AussALL.BackgroundImage = My.Resources.LoopAus01
             End If
         End If

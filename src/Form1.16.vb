@@ -44,9 +44,9 @@ Partial Public Class Form1
                 PWTB.Focus()
                 Exit Sub
             End If
-            ' A second click while locked compares the box against password 1 only; the step to
-            ' password 2 runs only when Enter is pressed in PWTB_KeyDown.
-            If PWTB.Text = Konfig.UserPW.Text Then
+            ' A second click while locked unlocks with password 1 only when no password 2 is set;
+            ' the step to password 2 runs only when Enter is pressed in PWTB_KeyDown.
+            If PWTB.Text = Konfig.UserPW.Text And Konfig.UserPW2.Text = "" Then
                 UserLock = False
                 PWTB.Text = ""
                 PWTB.Visible = False
@@ -285,7 +285,7 @@ Partial Public Class Form1
             RightVolume2.Visible = True
             Me.Width = myWidth
             LessDir.Location = New Point(myWidth - PlessVolume.Width, Counterbox.Location.Y)
-            LBschoen.Height = (GlimSearch.Location.Y - LBschoen.Location.Y) / LBschoen.ItemHeight * LBschoen.ItemHeight
+            LBschoen.Height = ((GlimSearch.Location.Y - LBschoen.Location.Y) \ LBschoen.ItemHeight) * LBschoen.ItemHeight
             MainLog.Height = LBschoen.Height
             ExitBut.Location = New Point((myWidth - 32), 7)
             MinButt.Location = New Point((myWidth - 62), 7)

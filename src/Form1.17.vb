@@ -186,9 +186,8 @@ Partial Public Class Form1
             Dim tag As Boolean = False
             If FileTrans Then
 
-                ' Waits by pumping the message queue until the reply handler clears FileTrans. The
-                ' htttpTimeOut tick clears only HttpJob, so this loop does not end through that
-                ' timer.
+                ' Waits by pumping the message queue until the reply handler clears FileTrans or
+                ' htttpTimeOut fires once.
                 While FileTrans
                     Application.DoEvents()
 
@@ -217,9 +216,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub htttpTimeOut_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles htttpTimeOut.Tick
-        ' Ends a pending HttpJob wait and stops itself, so the timeout fires at most once per
-        ' request.
+        ' Ends a pending HttpJob or file wait and stops itself, so the timeout fires at most once
+        ' per request.
         HttpJob = False
+        FileTrans = False
         htttpTimeOut.Enabled = False
 
     End Sub
@@ -623,10 +623,11 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-            ' Only error number 57 shows a message. Any other failure ends the export silently.
+            ' Error number 57 says that the file exists; any other failure shows its own message.
             If Err.Number = 57 Then
                 MsgBox("File " & FolderBrowserDialog1.SelectedPath + "\" + XMLFileName & " already exist", vbExclamation, "No File Export")
-
+            Else
+                MsgBox(ex.Message, vbExclamation, "No File Export")
             End If
         End Try
     End Sub

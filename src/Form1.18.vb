@@ -173,10 +173,8 @@ Partial Public Class Form1
                 ' end with a path separator.
                 mFILE = MyFAV & MainLog.SelectedItems(x - 1).ToString
                 fFILE = SysFAV & MainLog.SelectedItems(x - 1).ToString
-                ' CopyFile without the overwrite flag throws when the file already exists in the
-                ' public list. The Catch then stops the loop: files already copied stay, the rest
-                ' are skipped, and BrowseRecords is not called.
-                My.Computer.FileSystem.CopyFile(mFILE, fFILE)
+                ' An entry already in the public list is kept as it is.
+                If Not My.Computer.FileSystem.FileExists(fFILE) Then My.Computer.FileSystem.CopyFile(mFILE, fFILE)
                 ' Val turns the counter text into a number and the "1" is converted back to a
                 ' number, so the result is a sum and not a joined string: "4" becomes 5. Empty or
                 ' non-numeric text counts as 0.

@@ -52,11 +52,7 @@ Partial Public Class Form1
     Public MyColorON As System.Drawing.Color = Color.Yellow
 
 
-    ''' <summary>
-    ''' RGB packs 41 into each of the low three bytes, giving &amp;H292929 with a zero top byte, so
-    ''' FromArgb reads it as alpha 0.
-    ''' </summary>
-    Public MySliderON As System.Drawing.Color = Color.FromArgb(RGB(41, 41, 41))
+    Public MySliderON As System.Drawing.Color = Color.FromArgb(41, 41, 41)
 
     Public SNAP(3, 1) As Integer
 

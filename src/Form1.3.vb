@@ -50,18 +50,23 @@ Partial Public Class Form1
             End With
 
             TheProcess.Start()
-            ' Waits at most 10000 ms, which is 10 seconds. A timeout reports the error and returns
-            ' False.
+            ' Waits at most 10000 ms, which is 10 seconds. A timeout or a failing net reports the
+            ' error and returns False.
             If TheProcess.WaitForExit(10000) Then
+                If TheProcess.ExitCode <> 0 Then
+                    Meldung("Mapping fails, net exit code " & TheProcess.ExitCode.ToString, True)
+                    Return False
+                End If
                 Meldung("Mapping o.k. in less than 10 seconds", False)
             Else
                 Meldung("Mapping Time out", True)
                 Return False
             End If
-            ' True means only that net finished within the time limit. Its exit code is not read.
             Return True
         Catch error_ As Exception
             Return False
+        Finally
+            TheProcess.Dispose()
         End Try
     End Function
     Function RemoveNetworkDrive(Drive As String, nwPath As String)
@@ -73,7 +78,7 @@ Partial Public Class Form1
             End If
             With TheProcess.StartInfo
                 .FileName = "net"
-                .Arguments = String.Format("use " & Drive, nwPath & " /DELETE")
+                .Arguments = String.Format("use {0} /DELETE", Drive)
                 .UseShellExecute = False
                 .CreateNoWindow = True
             End With
@@ -91,6 +96,8 @@ Partial Public Class Form1
             RemoveNetworkDrive = True
         Catch error_ As Exception
             RemoveNetworkDrive = False
+        Finally
+            TheProcess.Dispose()
         End Try
     End Function
     Function NetworkDriveOK(Drive As String)

@@ -27,8 +27,9 @@ Partial Public Class Form1
             RCserver.Start()
         Catch ex As Exception
             If Err.Number <> 0 Then
+                Meldung("Error " & Err.Number.ToString & " in opening remote control port " & RCportN.ToString, True)
             End If
-            ' A bad address or a busy port leaves remote control off, with no log entry.
+            ' A bad address or a busy port leaves remote control off.
             Exit Sub
         End Try
 
@@ -149,6 +150,8 @@ Partial Public Class Form1
         Catch ex As Exception
             If Err.Number <> 0 Then
                 FileOpen(99, Pfad + "iPlay_Sys_Log.txt", OpenMode.Append, OpenAccess.ReadWrite)
+                PrintLine(99, Now & " Warning:" & Str(Err.Number) & " <error in IP adapter")
+                FileClose(99)
             End If
         End Try
     End Sub

@@ -23,7 +23,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Every exception is swallowed, so a failure leaves the labels partly filled from this
+    ''' An exception is only logged, so a failure leaves the labels partly filled from this
     ''' recording and partly cleared.
     ''' </summary>
     Private Sub StringDisplay()
@@ -198,6 +198,8 @@ Partial Public Class Form1
                     End If
                 End If
             Else
+                ' Cleared first, so a recording that is not found shows no size of another one.
+                SecFL = 0
                 If HttpView = True Then
                     If PlayerManualStop = True Then
                         Http_Anfrage("SI", OrgUrl.Text)
@@ -213,8 +215,6 @@ Partial Public Class Form1
                         SecFC = fi.CreationTime
                     End If
                 End If
-                ' If the file was not found, SecFL still holds the previous recording's length,
-                ' and that size is shown.
                 Dim nenner2 As Double = Int(SecFL / 1000)
                 nenner = nenner2.ToString
                 If Len(nenner) > 3 Then
@@ -231,6 +231,7 @@ Partial Public Class Form1
             'xml agent fragen
             XMLabfragen()
         Catch ex As Exception
+            Meldung("Error " & Err.Number.ToString & " in Display Record", True)
         End Try
     End Sub
 
@@ -392,30 +393,31 @@ Partial Public Class Form1
                 NoteDatei = Datei
                 f = New FileInfo(Datei)
                 If f.Exists = True Then
-                    Dim yr01 As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.GetEncoding(1252))
-                    'lines einzeln lesen
-                    Do
-                        ' In VB, Nothing compares equal to "", so the end-of-file Nothing is
-                        ' skipped here and the loop test then ends the read.
-                        ReadNext = yr01.ReadLine
-                        If ReadNext <> "" Then
-                            ' A line counts as a mark if it contains SNAP anywhere, but the fields
-                            ' are read from fixed positions, so SNAP must start the line. Any
-                            ' other non-empty line replaces NoteText, so the last text line wins.
-                            If InStr(ReadNext, "SNAP") = 0 Then
-                                ' ist keine SNAP zeile sondern es text, könnte mehrfach sein aber nicht als Snap kennzeichnung
-                                NoteText.Text = ReadNext
-                            Else
-                                ' Mark format: position 5 is the slot 0 to 3, then two digits each
-                                ' for the two values. For example, "SNAP21234" sets SNAP(2,0)=12
-                                ' and SNAP(2,1)=34.
-                                sn = Val(Mid(ReadNext, 5, 1))
-                                SNAP(sn, 0) = Val(Mid(ReadNext, 6, 2))
-                                SNAP(sn, 1) = Val(Mid(ReadNext, 8, 2))
+                    Using yr01 As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.GetEncoding(1252))
+                        'lines einzeln lesen
+                        Do
+                            ' In VB, Nothing compares equal to "", so the end-of-file Nothing is
+                            ' skipped here and the loop test then ends the read.
+                            ReadNext = yr01.ReadLine
+                            If ReadNext <> "" Then
+                                ' A line counts as a mark if it contains SNAP anywhere, but the fields
+                                ' are read from fixed positions, so SNAP must start the line. Any
+                                ' other non-empty line replaces NoteText, so the last text line wins.
+                                If InStr(ReadNext, "SNAP") = 0 Then
+                                    ' ist keine SNAP zeile sondern es text, könnte mehrfach sein aber nicht als Snap kennzeichnung
+                                    NoteText.Text = ReadNext
+                                Else
+                                    ' Mark format: position 5 is the slot 0 to 3, then two digits each
+                                    ' for the two values. For example, "SNAP21234" sets SNAP(2,0)=12
+                                    ' and SNAP(2,1)=34.
+                                    sn = Val(Mid(ReadNext, 5, 1))
+                                    SNAP(sn, 0) = Val(Mid(ReadNext, 6, 2))
+                                    SNAP(sn, 1) = Val(Mid(ReadNext, 8, 2))
+                                End If
                             End If
-                        End If
-                    Loop Until ReadNext Is Nothing
-                    yr01.Close()
+                        Loop Until ReadNext Is Nothing
+                        yr01.Close()
+                    End Using
                 End If
             End If
             Auss1A.Tag = SNAP(0, 0).ToString

@@ -229,6 +229,8 @@ Partial Public Class Form1
         Catch ex As Exception
             SysStatus.Text = "Error " & Err.Number.ToString
             PKstatus = False
+        Finally
+            prcs.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -299,6 +301,8 @@ Partial Public Class Form1
                     If Rdata(5, index) <> "o" Then Rdata(5, index) = "<" Else Rdata(5, index) = ">"
                     Dim nods As XmlNode = node.SelectSingleNode("flow")
                     For Each secNode As XmlNode In nods
+                        ' The flow entries fill rows up to 99 as well; further entries are left out.
+                        If index >= 99 Then Exit For
                         Try
                             If InStr(secNode.OuterXml, "status") > 0 Then
                                 ' Attribute values have embedded double quotes stripped before
@@ -309,7 +313,7 @@ Partial Public Class Form1
                             Dim CalledTel As String = ""
                             Dim CallerOb As String = ""
                             Dim CallerTel As String = ""
-                            If secNode.Attributes("status").Value.Replace(Chr(34), "") = "co" Then rectstr2 = True 'start up talk UTC Convert
+                            If Rdata(3, index) = "co" Then rectstr2 = True 'start up talk UTC Convert
                             If InStr(secNode.OuterXml, "ep1_number") > 0 Then ' the called 
                                 CallerOb = secNode.Attributes("ep1_number").Value.ToString().Replace(Chr(34), "") 'Called B-it
                                 CalledOb = "" : CalledTel = ""

@@ -496,7 +496,7 @@ Partial Public Class Form1
             D1 = Screen.AllScreens(1).Bounds
             D2 = D1.Size
             MyW2 = D2.Width
-            D1 = Screen.AllScreens(0).Bounds
+            D1 = Screen.AllScreens(1).Bounds
             D2 = D1.Size
             MyH2 = D2.Height
 

@@ -7,10 +7,11 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub UserParameterSichern()
+        Dim writer As XmlTextWriter = Nothing
         Try
             Meldung("save user parameter", False)
             Dim Unic As New System.Text.UnicodeEncoding()
-            Dim writer As New XmlTextWriter(Pfad + "iPlayer_User_Setup.xml", Unic)
+            writer = New XmlTextWriter(Pfad + "iPlayer_User_Setup.xml", Unic)
             With writer
                 .Formatting = Formatting.Indented
                 .Indentation = 4
@@ -99,6 +100,7 @@ Partial Public Class Form1
 
             End With
         Catch ex As Exception
+            If writer IsNot Nothing Then writer.Close()
             If Err.Number <> 0 Then
                 FileOpen(99, Pfad + "iRecorder_Event_Log.txt", OpenMode.Append, OpenAccess.ReadWrite)
                 PrintLine(99, Now & " Warning:" & Str(Err.Number) & " <error in Saving User Parameter")

@@ -38,9 +38,9 @@ Partial Public Class Form1
             Next a
 
 
-            ' Swaps neighbours (1,2), (3,4), … after the XOR. Each pair swaps back on the next
-            ' pass.
-            For b = 1 To aa Step 2
+            ' Swaps neighbours (1,2), (3,4), … after the XOR; an odd last byte stays. Each pair
+            ' swaps back on the next pass.
+            For b = 1 To aa - 1 Step 2
                 ByMy = CodeArr(b)
                 CodeArr(b) = CodeArr(b + 1)
                 CodeArr(b + 1) = ByMy
@@ -61,6 +61,8 @@ Partial Public Class Form1
             MyFileStrW.Close()
             Return True
         Catch ex As Exception
+            If MyFileStrR IsNot Nothing Then MyFileStrR.Close()
+            If MyFileStrW IsNot Nothing Then MyFileStrW.Close()
             Meldung("Error" & Err.Number.ToString & " in coding/decoding file " & FileName, True)
             Return False
         End Try
@@ -121,13 +123,13 @@ Partial Public Class Form1
             IOrich = Mid(track, 9, 2)
 
             ' A .PCAP track that is gone may have been converted already. Mid up to InStr keeps
-            ' the dot, so "X.PCAP" becomes "X.wav", then "X.mp3". If neither exists, DirEmpty is
-            ' set and the list is left unchanged.
+            ' the dot, so "X.PCAP" becomes "X.wav", then "X.mp3", the name searched for below. If
+            ' neither exists, DirEmpty is set and the list is left unchanged.
             If InStr(track, ".PCAP") > 0 AndAlso Not My.Computer.FileSystem.FileExists(Konfig.PlStorePath.Text & Periode & "\" & track) Then
                 If My.Computer.FileSystem.FileExists(Konfig.PlStorePath.Text & Periode & "\" & Mid(track, 1, InStr(track, ".PCAP")) & "wav") Then
-                    track = Konfig.PlStorePath.Text & Periode & "\" & Mid(track, 1, InStr(track, ".PCAP")) & "wav"
+                    track = Mid(track, 1, InStr(track, ".PCAP")) & "wav"
                 ElseIf My.Computer.FileSystem.FileExists(Konfig.PlStorePath.Text & Periode & "\" & Mid(track, 1, InStr(track, ".PCAP")) & "mp3") Then
-                    track = Konfig.PlStorePath.Text & Periode & "\" & Mid(track, 1, InStr(track, ".PCAP")) & "mp3"
+                    track = Mid(track, 1, InStr(track, ".PCAP")) & "mp3"
                 Else
                     DirEmpty = True
                     Exit Sub

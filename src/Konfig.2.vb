@@ -23,11 +23,12 @@ Partial Public Class Konfig
     ''' Form1.AESver, so a reader must decrypt each value before comparing it with "ON".
     ''' </summary>
     Public Sub setup_speichern()
+        Dim SetupWrite As System.Xml.XmlTextWriter = Nothing
         Try
             Form1.Meldung("save setup", False)
             'save setup file
             Dim SS As New System.Text.UnicodeEncoding()
-            Dim SetupWrite As New System.Xml.XmlTextWriter(Form1.Pfad & "iPlayer_Setup.xml", SS)
+            SetupWrite = New System.Xml.XmlTextWriter(Form1.Pfad & "iPlayer_Setup.xml", SS)
             With SetupWrite
                 .Formatting = Xml.Formatting.Indented 'setzt automatische Einrückungen
                 .Indentation = 4
@@ -250,6 +251,8 @@ Partial Public Class Konfig
             ' above skips it.
             Form1.PLTimer.Enabled = True 'Aktualisieren innerer Schleifen
         Catch ex As Exception
+            ' The file is released, so later saves and reads can open it.
+            If SetupWrite IsNot Nothing Then SetupWrite.Close()
             ' A failure is only appended to the event log and never shown to the user. Str puts a
             ' leading space before positive numbers. File number 99 must not be open elsewhere
             ' while this runs.

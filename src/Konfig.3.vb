@@ -454,6 +454,8 @@ Partial Public Class Konfig
                                 Wurzel(Treffer) = LTrim(RTrim(Wurzel(ix)))
                             End If
                         Next
+                        ' A list of only empty entries names no user and changes nothing.
+                        If Treffer < 0 Then Exit Try
                         ReDim Preserve Wurzel(Treffer)
                         Form1.MoreUser.Items.Clear()
                         For i2 = 1 To Wurzel.Count

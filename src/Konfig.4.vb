@@ -84,16 +84,20 @@ Partial Public Class Konfig
 
         Form1.Archiv.Location = New System.Drawing.Point(ramount, Form1.Normlist.Location.Y)
         If AllowBackup.Checked = True Then
-            ' With the box ticked but a blank path after trimming, neither Form1.AllowBackup nor
-            ' Archiv's visibility is changed, and Archiv takes no room in the row.
+            ' With the box ticked but a blank path after trimming, backup is off as when unticked,
+            ' and Archiv is hidden and takes no room in the row.
             BUPath.Text = LTrim(RTrim(BUPath.Text))
             If BUPath.Text <> "" Then
                 Form1.AllowBackup = True
                 Form1.Archiv.Visible = True
                 ramount = ramount + Form1.Archiv.Width + larg
+            Else
+                Form1.AllowBackup = False
+                Form1.Archiv.Visible = False
             End If
         Else
             Form1.AllowBackup = False
+            Form1.Archiv.Visible = False
         End If
 
         ' The panel ends 4 pixels past the last visible button, so hidden buttons take no space.

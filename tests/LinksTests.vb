@@ -307,7 +307,8 @@ Public Class LinksTests
                            Assert.True(Serve(f, 15, Function() peer.Has("Player:SP")), "connect")
                            Konfig.AutoRecon.Checked = False
                            peer.Drop()
-                           Assert.True(Serve(f, 8, Function() Not f.LinkOK), "link lost")
+                           f.RecKeepAlive = -100     ' no keep-alive: the listener alone sees the closed link
+                           Assert.True(UI.Pump(3, Function() Not f.LinkOK), "link lost")
                            Serve(f, 4, Function() False)
                            Assert.Equal(1, peer.Connects)
                            Konfig.AutoRecon.Checked = True
@@ -377,6 +378,10 @@ Public Class LinksTests
                            Assert.Equal("done", items(0).SubItems(2).Text)
                            Assert.Equal("", items(19).Text)
                            Assert.Equal("03", f.iQMLIst.Tag)
+                           ' The server closes the link: the listener alone sees it.
+                           f.iQMEneabled = False
+                           peer.Dispose()
+                           Assert.True(UI.Pump(3, Function() Not f.iQMLinkOK), "link lost")
                        Finally
                            CloseQueue(f, peer)
                        End Try
@@ -431,6 +436,9 @@ Public Class LinksTests
                        Assert.True(UI.Pump(5, Function() state() = 1), "STOP")
                        Command(port, "GET /IPLEJEC HTTP/1.1")
                        Assert.True(UI.Pump(5, Function() f.NotifyIcon1.Text.EndsWith("No Track")), "EJEC")
+                       ' A capture that was converted already plays from its wav.
+                       Command(port, "GET /IPLTRAC2024_05_15_1012_4712.O.201.PCAP HTTP/1.1")
+                       Assert.True(UI.Pump(5, Function() state() = 3 AndAlso f.MediaPlayer1.URL.EndsWith("2024_05_15_1012_4712.O.201.wav")), "PCAP")
                    Finally
                        CloseRemote(f)
                        f.ButStop.PerformClick()
@@ -527,10 +535,23 @@ Public Class LinksTests
                        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.LBschoen, {EventArgs.Empty})
                        Assert.True(UI.Pump(10, Function() f.MediaPlayer1.URL.EndsWith("2024_05_15_1012_4712.O.201.wav")), "row 1 plays")
                        Assert.False(has("Player:SI2024_05_14_0930_4711.I.200.wav"))
+                       ' A recording gone from the server: its answer ends the wait for the file.
+                       f.EE.PerformClick()
+                       File.Delete(Path.Combine(UI.Home, "linkstore", "2024_05", "2024_05_14_0930_4711.I.200.wav"))
+                       File.WriteAllBytes(f.MySHD.Replace("\", "/") & "2024_05_14_0930_4711.I.200.wav", {})
+                       f.LBschoen.ClearSelected()
+                       f.LBschoen.SetSelected(0, True)
+                       f.ButPlay.PerformClick()
+                       Assert.True(has("Player:SF2024_05_14_0930_4711.I.200.wav"))
+                       Assert.False(f.FileTrans)
+                       ' The server goes away: the listener alone sees the closed link.
+                       f.rEneabled = False
+                       p.Kill()
+                       Assert.True(UI.Pump(3, Function() Not f.rLinkOK), "link lost")
                    Finally
                        f.ButStop.PerformClick()
                        f.rEneabled = False
-                       p.Kill()
+                       If Not p.HasExited Then p.Kill()
                        UI.Pump(3, Function()
                                       f.rSendToServer("Player:KA")
                                       Return Not f.rLinkOK
@@ -541,6 +562,43 @@ Public Class LinksTests
                        f.StoreRoot = root
                        f.JustPlayer = mode
                    End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub PlayerServerThatFailsLeavesNoLinkUpAndNoWait()
+        UI.Run(Sub()
+                   Using peer As New Peer()
+                       Dim f = UI.Main()
+                       Dim name As String = "2024_05_20_0800_4713.I.202.wav"
+                       Konfig.HttpServer.Checked = True
+                       Konfig.IPserver.Text = ""           ' no answer to the ping
+                       Konfig.PortServer.Text = peer.Port
+                       f.doNotPing = False
+                       f.rLinkOK = False
+                       f.rPingBoolean = True               ' as the ping just before found it
+                       f.rKeepAlive = 3
+                       f.rEneabled = True
+                       Try
+                           Assert.True(UI.Pump(5, Function() f.SysStatus.Text = "Link to Record Server fails"))
+                           Assert.False(f.rLinkOK)
+                           ' A server that takes the file request and never answers: the timeout ends the wait.
+                           Konfig.IPserver.Text = "127.0.0.1"
+                           f.rKeepAlive = 5
+                           Assert.True(UI.Pump(10, Function() peer.Connects = 1 AndAlso f.rLinkOK), "connect")
+                           f.rEneabled = False
+                           File.WriteAllBytes(f.MySHD.Replace("\", "/") & name, {})
+                           f.Http_Anfrage("SF", name)
+                           Assert.True(peer.Has("Player:SF" & name))
+                           Assert.False(f.FileTrans)
+                       Finally
+                           f.rEneabled = False
+                           peer.Dispose()
+                           UI.Pump(3, Function() Not f.rLinkOK)
+                           File.Delete(f.MySHD.Replace("\", "/") & name)
+                           Konfig.HttpServer.Checked = False
+                       End Try
+                   End Using
                End Sub)
     End Sub
 End Class

@@ -350,6 +350,13 @@ Public Class PlayTests
                        f.Ausspin2.PerformClick()
                        Assert.False(f.DoAussLoop)
                        Assert.Equal("", f.Auss2A.Text)
+                       ' Moving A of the first slot keeps its B.
+                       f.Snap1.PerformClick()
+                       f.AussB1.PerformClick()
+                       f.AussB2.PerformClick()
+                       Dim markB = f.Auss1B.Tag
+                       f.AussB1.PerformClick()
+                       Assert.Equal(markB, f.Auss1B.Tag)
                    Finally
                        If f.DoAllLoop Then f.AussALL.PerformClick()
                        If f.SlMemory.Tag = "M" Then Raise(f.SlMemory, "OnClick", EventArgs.Empty)
@@ -403,6 +410,13 @@ Public Class PlayTests
                        Assert.Equal(1, f.ListView1.Items.Count)
                        Assert.Equal("15.12.2026 14:30:05", f.ListView1.Items(0).Text)
                        Assert.Equal(14 * 3600 + 30 * 60 + 5, f.TrackTime)
+                       ' More flow entries than rows: the first rows are still listed.
+                       File.WriteAllText(xml, f.AESver("<cdr><record><id>ID77</id><alert-duration>4</alert-duration>" &
+                           "<call-duration>12</call-duration><obj>Desk</obj><time>15.12.2026 14:30:05</time><dir>i</dir><flow>" &
+                           String.Concat(Enumerable.Repeat("<ev status=""co"" ep1_number=""0301234"" ep2_number=""201"" />", 120)) & "</flow></record></cdr>"))
+                       Pick(f, 1)
+                       Pick(f, 0)
+                       Assert.Equal(20, f.ListView1.Items.Count)
                    Finally
                        File.Delete(xml)
                        f.LBschoen.ClearSelected()

@@ -248,6 +248,9 @@ Public Class RecordsTests
                    Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, ziel)
                    Assert.True(File.Exists(ziel & "/" & B & ".wav"))
                    Assert.False(File.Exists(ziel & "/" & B & ".txt"))
+                   ' A recording gone from the store is not exported, and the user is told.
+                   File.Delete(store & Monat & "/" & B & ".wav")
+                   Assert.Equal({"Browse For Folder", "No File Export"}, Dialog(f, AddressOf f.Export.PerformClick, DialogResult.OK, zweit))
                End Sub)
     End Sub
 
@@ -368,6 +371,22 @@ Public Class RecordsTests
                    Assert.Equal({B & ".wav", B & ".xml"}, Directory.GetFiles(store & Monat).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p))
                    Assert.Equal({B & ".wav"}, Liste(f))
                    Assert.Contains(" DELETE record ", File.ReadAllText(store & "TMP/iREC_Player_Log.txt"))
+                   ' Plain player mode needs no recorder link, with DelOR off too.
+                   K.DelOR.Checked = False
+                   f.LinkOK = False
+                   Dim browsed As String = f.BrowseDir.Text
+                   f.BrowseDir.Text = store & Monat & "\"
+                   f.JustPlayer = True
+                   Try
+                       f.BrowseRecords()
+                       f.MainLog.ClearSelected()
+                       f.MainLog.SetSelected(f.MainLog.Items.IndexOf(B & ".wav"), True)
+                       Assert.Equal({"WARNING!"}, Dialog(f, Sub() Assert.True(Menue(f, f.MLdel1)), DialogResult.Yes))
+                       Assert.False(File.Exists(store & Monat & "/" & B & ".wav"))
+                   Finally
+                       f.JustPlayer = False
+                       f.BrowseDir.Text = browsed
+                   End Try
                End Sub)
     End Sub
 

@@ -180,6 +180,9 @@ Public Class SettingsTests
                  f.UserSperre.PerformClick()
                  Assert.True(f.PWTB.Visible)
                  Assert.Equal("*"c, f.PWTB.PasswordChar)
+                 f.PWTB.Text = "Sperre1"
+                 f.UserSperre.PerformClick()    ' a click in place of Enter skips no password
+                 Assert.True(f.UserLock)
                  Enter(f.PWTB, "falsch")
                  Assert.True(f.UserLock)
                  Assert.True(f.Deckel.Visible)
@@ -202,9 +205,13 @@ Public Class SettingsTests
                  OpenSetup(f)
                  K.DataSource.SelectedTab = K.TabPage7
                  K.NWDrives.Text = "X:"
-                 K.NWDpath.Text = "\\ablage\aufnahmen"
+                 K.NWDpath.Text = "ablage"       ' no share: net fails
                  K.NWDuser.Text = "anna"
                  K.NWDpass.Text = "pw1"
+                 K.NWDConnect.PerformClick()
+                 Assert.Equal("Status: Not connected", K.NWDstatus.Text)
+                 Assert.DoesNotContain("Mapping o.k.", File.ReadAllLines(UI.Pfad & "iPlay_Sys_Log.txt").Last())
+                 K.NWDpath.Text = "\\ablage\aufnahmen"
                  K.NWDConnect.PerformClick()
                  Assert.Equal("Status: Connected!", K.NWDstatus.Text)
                  K.NWDremove.PerformClick()

@@ -1,7 +1,8 @@
 ' Stand-in for Windows' `net` command as the player starts it: `net use X: "\\server\share"
-' /user:"name" password` maps a drive, `net use X:` shows its mapping. The script `net` beside this
-' file runs it under Mono, so that a PATH holding this folder finds it by name. The mapping is
-' recorded for the WScript stand-in (stubs/WScript); no real mount is made.
+' /user:"name" password` maps a drive, `net use X:` shows its mapping, `net use X: /DELETE` removes
+' it. The script `net` beside this file runs it under Mono, so that a PATH holding this folder
+' finds it by name. The mapping is recorded for the WScript stand-in (stubs/WScript); no real
+' mount is made.
 Imports WScript
 
 Module Net
@@ -18,6 +19,11 @@ Module Net
             End If
             Console.WriteLine(mapped)
             Return 0
+        End If
+        If args(2).Equals("/DELETE", StringComparison.OrdinalIgnoreCase) Then
+            If NetDrives.Remove(args(1)) Then Console.WriteLine(args(1) & " was deleted successfully.") : Return 0
+            Console.Error.WriteLine("The network connection could not be found.")
+            Return 2
         End If
         ' Mono starts a process by POSIX shell rules, which turn the quoted "\\server" into "\server".
         Dim target = If(args(2).StartsWith("\") AndAlso Not args(2).StartsWith("\\"), "\" & args(2), args(2))
