@@ -408,6 +408,9 @@ Partial Public Class Form1
             rLinkOK = False
             rclient.Close()
             rLinkOK = False
+            ' A request still waiting for its answer ends with the link.
+            HttpJob = False
+            FileTrans = False
 
         End Try
 

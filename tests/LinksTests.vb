@@ -572,7 +572,7 @@ Public Class LinksTests
                        Dim f = UI.Main()
                        Dim name As String = "2024_05_20_0800_4713.I.202.wav"
                        Konfig.HttpServer.Checked = True
-                       Konfig.IPserver.Text = ""           ' no answer to the ping
+                       Konfig.IPserver.Text = "ping.invalid"   ' no answer to the ping
                        Konfig.PortServer.Text = peer.Port
                        f.doNotPing = False
                        f.rLinkOK = False
@@ -591,6 +591,17 @@ Public Class LinksTests
                            f.Http_Anfrage("SF", name)
                            Assert.True(peer.Has("Player:SF" & name))
                            Assert.False(f.FileTrans)
+                           ' The link drops in the middle of an answer: the wait ends with it.
+                           Dim answer As New Thread(Sub()
+                                                        SpinWait.SpinUntil(Function() peer.Has("Player:SI" & name), 5000)
+                                                        peer.Send("iREC:SI" & "0".PadRight(10) & "2024-05-20 08:00:00 ".PadRight(20) & "2024-05-20 08:00:00 " & name)
+                                                        Thread.Sleep(300)
+                                                        peer.Drop()
+                                                    End Sub)
+                           answer.Start()
+                           f.Http_Anfrage("SI", name)
+                           Assert.False(f.HttpJob)
+                           answer.Join()
                        Finally
                            f.rEneabled = False
                            peer.Dispose()
