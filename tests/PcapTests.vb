@@ -1,7 +1,7 @@
 Imports System.Security.Cryptography
 Imports System.Text
 
-''' <summary>pcap recordings, encrypted recordings, plain-player mode and transcription (issue 7).</summary>
+''' <summary>pcap recordings, encrypted recordings, plain-player mode and transcription.</summary>
 Public Class PcapTests
     Private Shared ReadOnly Folder As String = Path.Combine(UI.Home, "pcap")
 

@@ -1,6 +1,6 @@
 Imports WMPLib.WMPPlayState
 
-''' <summary>Browsing and playing recordings (issue 5), on WAV files the tests write into their own store.</summary>
+''' <summary>Browsing and playing recordings, on WAV files the tests write into their own store.</summary>
 Public Class PlayTests
     Implements IDisposable
     Private Shared ReadOnly Store As String = Path.Combine(UI.Home, "playstore") & "/"

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Issue 4: the settings dialog Konfig, the setup password, the user lock, network drives
+''' <summary>The settings dialog Konfig, the setup password, the user lock, network drives
 ''' and the user settings, driven through the default forms and their controls.</summary>
 Public Class SettingsTests
     Private Shared ReadOnly Property K As ixbeDex.Konfig
