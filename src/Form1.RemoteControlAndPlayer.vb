@@ -484,11 +484,8 @@ Partial Public Class Form1
 
     Private Sub MediaPlayer1_PlayStateChange(sender As Object, e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles MediaPlayer1.PlayStateChange
         Try
-            ' Windows Media Player states: 1 stopped, 2 paused, 3 playing, 8 media ended, 9
-            ' transitioning, 10 ready.
             Select Case e.newState
-                ' Stopped
-                Case 1
+                Case WMPLib.WMPPlayState.wmppsStopped
                     Timer1.Enabled = False
                     T1FirstLoop = True
                     ' A stop not caused by PressStop, with Looping1 on, only clears ActualClip.
@@ -501,8 +498,7 @@ Partial Public Class Form1
                         T1FirstLoop = True
                     End If
 
-                ' Playing
-                Case 3
+                Case WMPLib.WMPPlayState.wmppsPlaying
 
                     SysStatus.Text = ""
                     inPlay = True
@@ -541,24 +537,20 @@ Partial Public Class Form1
                     Timer1.Enabled = True
                     T1FirstLoop = True
 
-                ' Paused
-                Case 2
+                Case WMPLib.WMPPlayState.wmppsPaused
                     Timer1.Enabled = False
                     T1FirstLoop = True
                     GLButPlay.Visible = True
                     GL2ButPlay.Visible = False
                     SysStatus.Text = "" ' Player pause
 
-                ' Ended
-                Case 8
+                Case WMPLib.WMPPlayState.wmppsMediaEnded
                     SysStatus.Text = "MediaEnded"
                     NRecPlay()
 
-                ' Transitioning
-                Case 9
+                Case WMPLib.WMPPlayState.wmppsTransitioning
                     SysStatus.Text = "Transitioning"
-                ' ReadyState complete
-                Case 10
+                Case WMPLib.WMPPlayState.wmppsReady
                     SysStatus.Text = ""
                 Case Else
                     Timer1.Enabled = False

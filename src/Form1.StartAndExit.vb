@@ -123,11 +123,7 @@ Partial Public Class Form1
 
     End Sub
 
-    ''' <summary>
-    ''' lout is an ImageLayout value. Start_up passes 3, which is Stretch, when the screen DPI is
-    ''' not 96.
-    ''' </summary>
-    Private Sub ErleichterteBedinung(ByVal lout As Integer)
+    Private Sub ErleichterteBedinung(ByVal lout As ImageLayout)
 
         Export.BackgroundImageLayout = lout
         SetmyVol.BackgroundImageLayout = lout
@@ -191,7 +187,7 @@ Partial Public Class Form1
 
         UserSchluessel = ""
 
-        If ScreenDPI() <> 96 Then ErleichterteBedinung(3)
+        If ScreenDPI() <> 96 Then ErleichterteBedinung(ImageLayout.Stretch)
 
         ' Errors before this line go back to Form1_Load, whose Resume Next skips the rest of
         ' Start_up. From here on, each failing statement is skipped and Start_up continues.
