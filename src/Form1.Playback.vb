@@ -307,7 +307,7 @@ Partial Public Class Form1
                             If InStr(secNode.OuterXml, "status") > 0 Then
                                 ' Attribute values have embedded double quotes stripped before
                                 ' they are stored.
-                                Rdata(3, index) = secNode.Attributes("status").Value.ToString().Replace(Chr(34), "")
+                                Rdata(3, index) = secNode.Attributes("status").Value.Replace(Chr(34), "")
                             End If
                             Dim CalledOb As String = ""
                             Dim CalledTel As String = ""
@@ -315,13 +315,13 @@ Partial Public Class Form1
                             Dim CallerTel As String = ""
                             If Rdata(3, index) = "co" Then rectstr2 = True 'start up talk UTC Convert
                             If InStr(secNode.OuterXml, "ep1_number") > 0 Then ' the called 
-                                CallerOb = secNode.Attributes("ep1_number").Value.ToString().Replace(Chr(34), "") 'Called B-it
+                                CallerOb = secNode.Attributes("ep1_number").Value.Replace(Chr(34), "") 'Called B-it
                                 CalledOb = "" : CalledTel = ""
                                 If InStr(secNode.OuterXml, "ep1_name") > 0 Then
-                                    CalledOb = secNode.Attributes("ep1_name").Value.ToString().Replace(Chr(34), "") ' called name
+                                    CalledOb = secNode.Attributes("ep1_name").Value.Replace(Chr(34), "") ' called name
                                 End If
                                 If InStr(secNode.OuterXml, "ep1_dn") > 0 Then
-                                    CalledTel = secNode.Attributes("ep1_dn").Value.ToString().Replace(Chr(34), "") ' called  Tel nr
+                                    CalledTel = secNode.Attributes("ep1_dn").Value.Replace(Chr(34), "") ' called  Tel nr
                                 End If
                                 If CalledTel = "" Or CalledOb = "" Then
                                     Rdata(1, index) = CalledOb & " " & CallerOb & " " & CalledTel 'Called String
@@ -329,7 +329,7 @@ Partial Public Class Form1
                                     Rdata(1, index) = CalledOb & " (" & CallerOb & ") " & CalledTel
                                 End If
                                 If InStr(secNode.OuterXml, "type") > 0 Then
-                                    Rdata(1, index) = "<" & secNode.Attributes("type").Value.ToString().Replace(Chr(34), "") & ">" & Rdata(1, index)
+                                    Rdata(1, index) = "<" & secNode.Attributes("type").Value.Replace(Chr(34), "") & ">" & Rdata(1, index)
                                 End If
                                 If LabCalled.Tag = CallerOb Then
                                     LabCalled.Text = CallerOb & " " & CalledTel
@@ -339,13 +339,13 @@ Partial Public Class Form1
                                 End If
                             End If
                             If InStr(secNode.OuterXml, "ep2_number") > 0 Then 'The caller
-                                CallerTel = secNode.Attributes("ep2_number").Value.ToString().Replace(Chr(34), "") 'caller number
+                                CallerTel = secNode.Attributes("ep2_number").Value.Replace(Chr(34), "") 'caller number
                                 CalledOb = "" : CalledTel = ""
                                 If InStr(secNode.OuterXml, "ep2_name") > 0 Then
-                                    CalledOb = secNode.Attributes("ep2_name").Value.ToString().Replace(Chr(34), "") ' caller name
+                                    CalledOb = secNode.Attributes("ep2_name").Value.Replace(Chr(34), "") ' caller name
                                 End If
                                 If InStr(secNode.OuterXml, "ep2_dn") > 0 Then
-                                    CalledTel = secNode.Attributes("ep2_dn").Value.ToString().Replace(Chr(34), "") ' caller Tel nr
+                                    CalledTel = secNode.Attributes("ep2_dn").Value.Replace(Chr(34), "") ' caller Tel nr
                                 End If
                                 If CalledTel = "" Or CalledOb = "" Then
                                     Rdata(2, index) = CalledOb & " " & CallerTel & " " & CalledTel
@@ -353,7 +353,7 @@ Partial Public Class Form1
                                     Rdata(2, index) = CalledOb & " (" & CallerTel & ") " & CalledTel
                                 End If
                                 If InStr(secNode.OuterXml, "type") > 0 Then
-                                    Rdata(2, index) = Rdata(2, index) & "<" & secNode.Attributes("type").Value.ToString().Replace(Chr(34), "") & ">"
+                                    Rdata(2, index) = Rdata(2, index) & "<" & secNode.Attributes("type").Value.Replace(Chr(34), "") & ">"
                                 End If
                                 If LabCaller.Tag = CallerTel Then
                                     LabCaller.Text = CallerTel & " " & CalledTel
@@ -388,7 +388,7 @@ Partial Public Class Form1
             Dim filnam As String = ""
             Try
                 For Each ssnod As XmlNode In tempstr
-                    filnam = ssnod.SelectSingleNode("SecFN").Attributes("SecFN").Value.ToString().Replace(Chr(34), "")
+                    filnam = ssnod.SelectSingleNode("SecFN").Attributes("SecFN").Value.Replace(Chr(34), "")
                     If InStr(filnam, ".pcap") > 0 Then
                         If InStr(SecFN, ".pcap") > 0 Then
                             If filnam <> SecFN Then
@@ -417,7 +417,7 @@ Partial Public Class Form1
                                 Exit For
                             End If
                         End If
-                        If DatTimVer(ssnod.SelectSingleNode("SecFW").Attributes("SecFW").Value.Replace(Chr(34), "").ToString(), Format(SecFW, "dd.MM.yyyy HH:mm:ss")) = False Then
+                        If DatTimVer(ssnod.SelectSingleNode("SecFW").Attributes("SecFW").Value.Replace(Chr(34), ""), Format(SecFW, "dd.MM.yyyy HH:mm:ss")) = False Then
                             Allevents = 8
                         End If
                     End If

@@ -46,7 +46,7 @@ Partial Public Class Form1
                 Dim Justfi = New FileInfo(BrowseDir.Text & OrgUrl.Text)
                 If Justfi.Exists = True Then
                     'für Forme1
-                    LabID.Text = LTrim(Justfi.Name.ToString)
+                    LabID.Text = LTrim(Justfi.Name)
                     ToolTip1.SetToolTip(LeftVolume2, "Left")
                     ToolTip1.SetToolTip(VPB2, "Left")
                     ToolTip1.SetToolTip(RightVolume2, "Right")

@@ -161,7 +161,7 @@ Partial Public Class Form1
     ''' Keeps DirEmpty and the "no files" label in step with the list count.
     ''' </summary>
     Private Sub KeinFile()
-        If Val(MainLog.Items.Count) = 0 Then
+        If MainLog.Items.Count = 0 Then
             DirEmpty = True
             NoFiles.Visible = True
         Else

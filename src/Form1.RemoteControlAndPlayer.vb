@@ -383,7 +383,7 @@ Partial Public Class Form1
 
             ' Balance: a positive difference goes to DelLeft, a negative one to DelRight, and the
             ' other bar is set to 0. Both stay within 0 to 100.
-            LevX = Int(Lev2 - Lev3)
+            LevX = Lev2 - Lev3
             If LevX > 0 Then
                 DelLeft.Value = LevX
                 DelRight.Value = 0

@@ -390,7 +390,7 @@ Partial Public Class Form1
     Private Sub Info()
 
         Dim Nachricht As MsgBoxResult = MsgBox("Voice Recording Player " + vbNewLine + "(c) pelvovo AG Musterstadt Germany " + vbNewLine + "Edition " _
-            + Edition + vbNewLine + "Version " + Version + vbNewLine + "Build " + Build + vbNewLine + "Assemblies " + Application.ProductVersion.ToString, MsgBoxStyle.OkOnly, "Info - pelvovo Player")
+            + Edition + vbNewLine + "Version " + Version + vbNewLine + "Build " + Build + vbNewLine + "Assemblies " + Application.ProductVersion, MsgBoxStyle.OkOnly, "Info - pelvovo Player")
     End Sub
 
     Private Sub hilfeaufrufen()

@@ -213,7 +213,7 @@ Partial Public Class Form1
 
         Edition = "Player 2016"
         Version = "2016"
-        Build = Application.ProductVersion.ToString
+        Build = Application.ProductVersion
         Build = Mid$(Build, 5, 3)
         If InStr(Build, ".") > 0 Then Build = Mid$(Build, 1, InStr(Build, ".") - 1)
 

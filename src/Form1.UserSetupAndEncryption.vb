@@ -206,11 +206,11 @@ Partial Public Class Form1
                                                     JustPlayer = False
                                                 End If
                                             Case "BrowsePath"
-                                                BrowseDir.Text = reader.Value.ToString
+                                                BrowseDir.Text = reader.Value
                                             Case "TagFilter"
-                                                TagFilter.Text = reader.Value.ToString
+                                                TagFilter.Text = reader.Value
                                             Case "Periode"
-                                                Period.Text = reader.Value.ToString
+                                                Period.Text = reader.Value
                                                 Periode = Period.Text
                                             Case "AbisZ"
                                                 If reader.Value = "ON" Then
@@ -496,7 +496,7 @@ Partial Public Class Form1
         Dim User_Feedback As MsgBoxResult
         Dim Meldung1 = "Recording - Player" + vbNewLine + "(c) pelvovo AG Exampletown Germany " + vbNewLine + _
               "Version " + Version + vbNewLine + "Build " + Build + vbNewLine + _
-              "Assemblies " + Application.ProductVersion.ToString
+              "Assemblies " + Application.ProductVersion
         User_Feedback = MsgBox(Meldung1, , "Info - pelvovo VoiceRecorder")
     End Sub
 
