@@ -101,7 +101,6 @@ Partial Public Class Form1
         End Try
     End Function
     Function NetworkDriveOK(Drive As String)
-        Dim TheProcess As New Process()
         Dim FSO
         Try
             FSO = CreateObject("Scripting.FileSystemObject")
@@ -118,11 +117,10 @@ Partial Public Class Form1
     End Function
     Public Sub GetAvailNWdrives()
         On Error Resume Next
-        Dim original_drives, c_drive As String
+        Dim original_drives As String
         ' Drive roots are joined, for example "C:\D:\", so Contains can test for a letter followed
         ' by a colon.
         original_drives = Join(System.IO.Directory.GetLogicalDrives(), "")
-        c_drive = ""
         ' The letters D to Z (68 to 90) map to indices 0 to 22, so MyDrives needs at least 23
         ' slots. Slots for letters in use are left unchanged.
         For y As Integer = 68 To 90 'Start with D and end with Z
@@ -139,10 +137,8 @@ Partial Public Class Form1
         ' 96 is returned whenever no display device context can be created.
         Dim desDPI As Integer = 96
 
-        Dim displayName As String = "DISPLAY"
-        Dim aBlankString As String = ""
         Try
-            scrdc = CreateDC(displayName, aBlankString, 0, System.IntPtr.Zero)
+            scrdc = CreateDC("DISPLAY", "", 0, System.IntPtr.Zero)
         Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
             ' No gdi32 (Mono on Linux): no device context can be had.
         End Try

@@ -205,7 +205,6 @@ Partial Public Class Form1
     Public Sub Konvert(ByVal MyFile2conv As String, ByRef PKstatus As Boolean)
         Dim prcs As New Process
         Dim exec As String = Pfad & "pcap2wav.exe"
-        Dim WAVFile As String = Mid(MyFile2conv, 1, InStr(MyFile2conv, ".pcap")) & "wav"
         Try
             prcs.StartInfo.FileName = exec
             ' The path is quoted so names containing spaces reach the converter as one argument.
@@ -213,9 +212,6 @@ Partial Public Class Form1
             prcs.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             SysStatus.Text = "Converting..."
             prcs.Start()
-            Dim IstFertig As Boolean = False
-            Dim WaitTime As Integer = Now.Second
-            Dim WaitCNT As Integer = 0
             ' Waits for the converter while pumping window messages so the form keeps redrawing.
             ' There is no timeout, so a converter that hangs blocks here.
             Do
@@ -241,7 +237,6 @@ Partial Public Class Form1
     Public Sub XMLDecoder(ByVal Mystring As String)
         Dim index As Integer
         Dim records As XmlNodeList
-        Dim rectstr2 As Boolean
         Try
 
             MyXMLString = Mystring 'Xml file for varible
@@ -270,11 +265,6 @@ Partial Public Class Form1
                 .Columns.Add("Stat", Col7, HorizontalAlignment.Center)
                 .Columns.Add("Right", Col8, HorizontalAlignment.Left)
             End With
-            Dim rs As String = ""
-            Dim rn As Double = 0
-            Dim dd As Date = Now
-            Dim zd As Date = Now
-
             Dim XCDR As XmlDocument = New XmlDocument() 'XmlDocument zur Bearbeitung der Anfrage- Antwort.
             ' With no resolver, LoadXml does not fetch external DTDs or entities referenced by the
             ' response.
@@ -313,7 +303,6 @@ Partial Public Class Form1
                             Dim CalledTel As String = ""
                             Dim CallerOb As String = ""
                             Dim CallerTel As String = ""
-                            If Rdata(3, index) = "co" Then rectstr2 = True 'start up talk UTC Convert
                             If InStr(secNode.OuterXml, "ep1_number") > 0 Then ' the called 
                                 CallerOb = secNode.Attributes("ep1_number").Value.Replace(Chr(34), "") 'Called B-it
                                 CalledOb = "" : CalledTel = ""

@@ -98,29 +98,12 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub BrowseTrack(ByVal track As String)
         If Konfig.PlStorePath.Text = "" Then Exit Sub
-        Dim strW As String
-        Dim FilterAname, FilterBname, Tagname, IOrich As String
         Dim dirF As System.IO.FileInfo()
         Dim RecDir As DirectoryInfo
         Dim qry, qry3 As IOrderedEnumerable(Of FileInfo)
         Try
             Periode = Mid(track, 1, 7)
             RecDir = New DirectoryInfo(Konfig.PlStorePath.Text & Periode & "\")
-
-
-            FilterAname = "*"
-            FilterBname = "*"
-            Tagname = "*"
-            IOrich = "*"
-            Tagname = "*"
-
-            If AFilter.Text = "" Then
-                FilterAname = "*"
-            Else
-                FilterAname = AFilter.Text
-            End If
-            FilterBname = "*"
-            IOrich = Mid(track, 9, 2)
 
             ' A .PCAP track that is gone may have been converted already. Mid up to InStr keeps
             ' the dot, so "X.PCAP" becomes "X.wav", then "X.mp3", the name searched for below. If
@@ -135,10 +118,9 @@ Partial Public Class Form1
                     Exit Sub
                 End If
             End If
-            strW = track
 
             ' The track name is used as a search pattern, so any wildcards in it still match.
-            dirF = RecDir.GetFiles(strW)
+            dirF = RecDir.GetFiles(track)
 
 
             If DateHeader.Tag = "" Then
@@ -298,8 +280,6 @@ Partial Public Class Form1
                 MPG_ext = ""
                 strW = "*.*"
                 br2.v = {A_ext, M_ext, WMA_ext, AVI_ext, WMV_ext, MP4_ext, MPG_ext}
-                Dim br1 As DirectoryInfo
-                br1 = New DirectoryInfo(ActPath)
                 Dim v() As String
                 v = System.IO.Directory.GetFiles(ActPath)
                 Dim vFiles() As String = Array.FindAll(v, AddressOf br2.IsName)

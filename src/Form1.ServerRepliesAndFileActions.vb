@@ -19,7 +19,6 @@ Partial Public Class Form1
         Try
             Do While True
                 If noCredential = False Then    'no worry as long you can handle the password in setup as right  
-                    Dim ArbPuffer As String
                     Dim Code As String
                     Dim PointerB As Integer
                     Dim sec As String
@@ -50,7 +49,6 @@ Partial Public Class Form1
                             ' ".xml" counts.
                             PointerB = InStr(xmldatei, ".xml")     'iRECORDER Encoding like "Download=Periode\208914074-ext-XC13.xml!xml file content"
                             If PointerB > 0 AndAlso IstRelativerName(Mid(xmldatei, 1, PointerB + 3)) Then
-                                ArbPuffer = Mid(xmldatei, 1, PointerB + 3)
                                 ' Append mode means repeated messages for the same name add to
                                 ' the file.
                                 FileClose(99)
@@ -88,7 +86,6 @@ Partial Public Class Form1
                                 End If
                             End If
                         ElseIf Code = "SI" Then  'secure information received
-                            Dim SecInfo As String = Mid(rArbeitsbuffer.Items.Item(0), 8, 500)
                             ' Fixed columns with trailing blanks trimmed: SecFL is 10 chars
                             ' from 8, SecFW 20 from 18, SecFC 20 from 38, and SecFN up to 200
                             ' from 58.
@@ -392,16 +389,14 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub loescheSecDaten(Ziel As String)
         ' delete secure data if exist
-        Dim Quelle As String
         Dim xmlFile As XmlDocument
         Dim node As XmlNode
         Dim listOfSingleProperty As XmlNodeList
         Dim cnode As XmlNode
 
         Try
-            Quelle = Ziel
             xmlFile = New XmlDocument()
-            xmlFile.Load(Quelle)
+            xmlFile.Load(Ziel)
             ' A summary lacking any of the four nodes makes this throw. Nothing is saved, and the
             ' error goes on to the event log below.
             Try
@@ -416,7 +411,7 @@ Partial Public Class Form1
                     node = cnode.SelectSingleNode("SecFC")
                     node.Attributes("SecFC").Value = ""
                 Next
-                xmlFile.Save(Quelle)
+                xmlFile.Save(Ziel)
             Catch ex As Exception
                 Throw
             End Try

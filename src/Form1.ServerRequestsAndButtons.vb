@@ -182,8 +182,6 @@ Partial Public Class Form1
             ' Starts the one-shot timeout for the wait below. Its tick disables the timer again.
             htttpTimeOut.Enabled = True
 
-            Dim Started As Date = Now()
-            Dim tag As Boolean = False
             If FileTrans Then
 
                 ' Waits by pumping the message queue until the reply handler clears FileTrans or
@@ -389,7 +387,7 @@ Partial Public Class Form1
 
     Private Sub Info()
 
-        Dim Nachricht As MsgBoxResult = MsgBox("Voice Recording Player " + vbNewLine + "(c) pelvovo AG Musterstadt Germany " + vbNewLine + "Edition " _
+        MsgBox("Voice Recording Player " + vbNewLine + "(c) pelvovo AG Musterstadt Germany " + vbNewLine + "Edition " _
             + Edition + vbNewLine + "Version " + Version + vbNewLine + "Build " + Build + vbNewLine + "Assemblies " + Application.ProductVersion, MsgBoxStyle.OkOnly, "Info - pelvovo Player")
     End Sub
 

@@ -124,8 +124,7 @@ Partial Public Class Form1
                                 Element = reader.Name
                                 If Element = "General" AndAlso reader.AttributeCount > 0 Then
                                     Do Until Not reader.MoveToNextAttribute
-                                        Dim FatName = reader.Name
-                                        Select Case FatName
+                                        Select Case reader.Name
                                             Case "Volume"
                                                 Volsumme2.Value = reader.Value
                                                 VolVal.Tag = Volsumme2.Value
@@ -493,11 +492,10 @@ Partial Public Class Form1
 
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        Dim User_Feedback As MsgBoxResult
         Dim Meldung1 = "Recording - Player" + vbNewLine + "(c) pelvovo AG Exampletown Germany " + vbNewLine + _
               "Version " + Version + vbNewLine + "Build " + Build + vbNewLine + _
               "Assemblies " + Application.ProductVersion
-        User_Feedback = MsgBox(Meldung1, , "Info - pelvovo VoiceRecorder")
+        MsgBox(Meldung1, , "Info - pelvovo VoiceRecorder")
     End Sub
 
     Private Sub Period_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Period.Click
