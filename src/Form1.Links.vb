@@ -85,9 +85,9 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub RecServerConncet()
+    Private Sub rServerConnect()
         '*******************************************************************
-        ' Establish link Recorder
+        ' Establish link Player Server
         '*******************************************************************
         If rLinkOK = False Then
             rlinkDown()
@@ -257,7 +257,7 @@ Partial Public Class Form1
             Me.Cursor = Cursors.Default
             SysStatus.Text = "Link to Recorder fails"
             PingBoolean = False
-            ' Same cleanup rule as the recorder link: close only streams that exist, and only
+            ' Same cleanup rule as the player-server link: close only streams that exist, and only
             ' once.
             If Not client.Connected Then
                 If Warschonmal = True Then

@@ -344,7 +344,7 @@ Partial Public Class Form1
                             ' is idle.
                             If ButPlay.FlatAppearance.BorderColor = Color.DarkGray Then
                                 rclient = New TcpClient()
-                                Call RecServerConncet()
+                                Call rServerConnect()
 
                             End If
 
