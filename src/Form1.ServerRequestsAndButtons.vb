@@ -273,7 +273,7 @@ Partial Public Class Form1
         If (answer = MsgBoxResult.Yes) Then SendToServer("Player:STOPRECORDER")
     End Sub
 
-    Private Sub ExitRecorders_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitRecorder.MouseHover
+    Private Sub ExitRecorder_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitRecorder.MouseHover
         Cursor.Current = Cursors.Hand
         ExitRecorder.FlatAppearance.BorderSize = 1
 
@@ -421,7 +421,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub PlessCDR1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PlessCDR.MouseMove
+    Private Sub PlessCDR_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PlessCDR.MouseMove
         Cursor.Current = Cursors.Hand
 
     End Sub
@@ -449,7 +449,7 @@ Partial Public Class Form1
         Cursor.Current = Cursors.Hand
     End Sub
 
-    Private Sub SlMemorye_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SlMemory.MouseLeave
+    Private Sub SlMemory_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles SlMemory.MouseLeave
         Cursor.Current = Cursors.Default
     End Sub
 

@@ -398,7 +398,7 @@ Partial Public Class Form1
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub Archivt_MouseMove(sender As Object, e As MouseEventArgs) Handles Archiv.MouseMove
+    Private Sub Archiv_MouseMove(sender As Object, e As MouseEventArgs) Handles Archiv.MouseMove
         Cursor.Current = Cursors.Hand
     End Sub
 
