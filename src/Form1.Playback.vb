@@ -15,7 +15,7 @@ Partial Public Class Form1
             NotifyIcon1.Icon = My.Resources.PlPlay01
             NotifyIcon1.Text = "pelvovo Player" & vbCr & "Play"
             Dim extr As String
-            Dim foto As Boolean
+            Dim PKstatus As Boolean
             VideoSwitch = False
             If JustPlayer = True Then
                 TTRpic.Visible = False
@@ -97,7 +97,7 @@ Partial Public Class Form1
                         ' jetztklar prevents decrypting and converting the same capture twice. It
                         ' is set once the conversion attempt has been made.
                         If jetztklar = False Then
-                            foto = True
+                            PKstatus = True
                             If IstClear(ResourceURL) = False Then
                                 ' When the file is not clear, it is decrypted first. Mydecriptfile
                                 ' stays empty if no decrypted copy exists, and then the original
@@ -105,8 +105,8 @@ Partial Public Class Form1
                                 Audioentschl(ResourceURL, OrgUrl.Text)
                                 If Mydecriptfile <> "" Then
                                     AESflag = True
-                                    Konvert(Mydecriptfile, foto)
-                                    If foto = False Then
+                                    Konvert(Mydecriptfile, PKstatus)
+                                    If PKstatus = False Then
                                         ResourceURL = ""
                                     Else
                                         ' Replaces the ".pcap" extension with "wav", keeping the
@@ -117,8 +117,8 @@ Partial Public Class Form1
                                     LabEnc.Visible = True
                                 Else
                                     AESflag = False
-                                    Konvert(ResourceURL, foto)
-                                    If foto = False Then
+                                    Konvert(ResourceURL, PKstatus)
+                                    If PKstatus = False Then
                                         ResourceURL = ""
                                     Else
                                         ResourceURL = Mid(ResourceURL, 1, InStr(ResourceURL, ".pcap")) & "wav"
@@ -126,8 +126,8 @@ Partial Public Class Form1
                                 End If
                             Else
                                 AESflag = False
-                                Konvert(ResourceURL, foto)
-                                If foto = False Then
+                                Konvert(ResourceURL, PKstatus)
+                                If PKstatus = False Then
                                     ResourceURL = ""
                                 Else
                                     ResourceURL = Mid(ResourceURL, 1, InStr(ResourceURL, ".pcap")) & "wav"
@@ -242,17 +242,17 @@ Partial Public Class Form1
             MyXMLString = Mystring 'Xml file for varible
             SysStatus.Text = ""
             ListView1.Items.Clear()
-            Dim xxx1 As Integer = ListView1.Width
+            Dim listWidth As Integer = ListView1.Width
             ' The eight fractions add up to 1.00 of the list width. A 1000 pixel list gives
             ' columns of 150, 150, 50, 50, 260, 40, 40 and 260.
-            Dim Col1 As Integer = CInt(xxx1 * 0.15)
-            Dim Col2 As Integer = CInt(xxx1 * 0.15)
-            Dim Col3 As Integer = CInt(xxx1 * 0.05)
-            Dim Col4 As Integer = CInt(xxx1 * 0.05)
-            Dim Col5 As Integer = CInt(xxx1 * 0.26)
-            Dim Col6 As Integer = CInt(xxx1 * 0.04)
-            Dim Col7 As Integer = CInt(xxx1 * 0.04)
-            Dim Col8 As Integer = CInt(xxx1 * 0.26)
+            Dim Col1 As Integer = CInt(listWidth * 0.15)
+            Dim Col2 As Integer = CInt(listWidth * 0.15)
+            Dim Col3 As Integer = CInt(listWidth * 0.05)
+            Dim Col4 As Integer = CInt(listWidth * 0.05)
+            Dim Col5 As Integer = CInt(listWidth * 0.26)
+            Dim Col6 As Integer = CInt(listWidth * 0.04)
+            Dim Col7 As Integer = CInt(listWidth * 0.04)
+            Dim Col8 As Integer = CInt(listWidth * 0.26)
             With Me.ListView1 'Listview Columns füllen.
                 .Columns.Clear()
                 .Items.Clear()
@@ -372,11 +372,11 @@ Partial Public Class Form1
                 Exit Do
             Loop
 
-            Dim tempstr As XmlNodeList = XCDR.GetElementsByTagName("summary")
+            Dim summaries As XmlNodeList = XCDR.GetElementsByTagName("summary")
             Dim Allevents As Integer = 0
             Dim filnam As String = ""
             Try
-                For Each ssnod As XmlNode In tempstr
+                For Each ssnod As XmlNode In summaries
                     filnam = ssnod.SelectSingleNode("SecFN").Attributes("SecFN").Value.Replace(Chr(34), "")
                     If InStr(filnam, ".pcap") > 0 Then
                         If InStr(SecFN, ".pcap") > 0 Then

@@ -371,10 +371,10 @@ Partial Public Class Form1
     End Sub
 
     Public Sub pcaptoWavConvert(Sourcedir As String)
-        Dim Fname As Boolean = True
+        Dim PKstatus As Boolean = True
         AESflag = False
-        Konvert(Sourcedir, Fname)
-        If Fname = False Then
+        Konvert(Sourcedir, PKstatus)
+        If PKstatus = False Then
             ResourceURL = ""
         Else
             ' Keeps the name up to the dot of ".pcap", so "x\a.pcap" becomes "x\a.wav".
@@ -391,7 +391,7 @@ Partial Public Class Form1
         ' delete secure data if exist
         Dim xmlFile As XmlDocument
         Dim node As XmlNode
-        Dim listOfSingleProperty As XmlNodeList
+        Dim summaries As XmlNodeList
         Dim cnode As XmlNode
 
         Try
@@ -400,8 +400,8 @@ Partial Public Class Form1
             ' A summary lacking any of the four nodes makes this throw. Nothing is saved, and the
             ' error goes on to the event log below.
             Try
-                listOfSingleProperty = xmlFile.GetElementsByTagName("summary")
-                For Each cnode In listOfSingleProperty
+                summaries = xmlFile.GetElementsByTagName("summary")
+                For Each cnode In summaries
                     node = cnode.SelectSingleNode("SecFN")
                     node.Attributes("SecFN").Value = ""
                     node = cnode.SelectSingleNode("SecFL")
