@@ -258,7 +258,7 @@ Partial Public Class Form1
             ' Player mode lists any audio of the chosen type and skips the recording-name pattern.
             ' formatTyp 0 gives wav/mp3/wma; any other value gives pcap only.
             If JustPlayer Then
-                Dim br2 As New B2
+                Dim extFilter As New ExtensionFilter
                 Dim A_ext, M_ext, WMA_ext As String
                 If formatTyp = 0 Then
                     A_ext = ".wav"
@@ -279,10 +279,10 @@ Partial Public Class Form1
                 MP4_ext = ""
                 MPG_ext = ""
                 strW = "*.*"
-                br2.v = {A_ext, M_ext, WMA_ext, AVI_ext, WMV_ext, MP4_ext, MPG_ext}
-                Dim v() As String
-                v = System.IO.Directory.GetFiles(ActPath)
-                Dim vFiles() As String = Array.FindAll(v, AddressOf br2.IsName)
+                extFilter.Extensions = {A_ext, M_ext, WMA_ext, AVI_ext, WMV_ext, MP4_ext, MPG_ext}
+                Dim allFiles() As String
+                allFiles = System.IO.Directory.GetFiles(ActPath)
+                Dim vFiles() As String = Array.FindAll(allFiles, AddressOf extFilter.Matches)
                 ' Only the file name is listed, cut at 188 characters.
                 For br = 0 To vFiles.Count - 1
                     vFiles(br) = Mid(Path.GetFileName(vFiles(br)), 1, 188)
