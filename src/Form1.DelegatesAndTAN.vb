@@ -55,38 +55,38 @@ Partial Public Class Form1
             For f = 1 To MainLog.Items.Count
                 OrgUrl.Text = MainLog.Items.Item(f - 1).ToString
                 StringDisplay()
-                Dim myNewD As String
-                Dim myNewM As String
-                Dim myNewY As String
+                Dim myNewYear As String
+                Dim myNewMonth As String
+                Dim myNewDay As String
 
-                Dim myOldD As String
-                Dim myOldM As String
-                Dim myOldY As String
+                Dim myOldYear As String
+                Dim myOldMonth As String
+                Dim myOldDay As String
 
                 ' CDRnib(0) is read right after StringDisplay, so these parts come from whatever
-                ' that call leaves there for the current item. For "ab.cd.efgh" they are myNewY
-                ' "ab", myNewM "cd" and myNewD "efgh".
-                myNewD = Mid(CDRnib(0), 7, 4)
-                myNewM = Mid(CDRnib(0), 4, 2)
-                myNewY = Mid(CDRnib(0), 1, 2)
+                ' that call leaves there for the current item. For "ab.cd.efgh" they are myNewDay
+                ' "ab", myNewMonth "cd" and myNewYear "efgh".
+                myNewYear = Mid(CDRnib(0), 7, 4)
+                myNewMonth = Mid(CDRnib(0), 4, 2)
+                myNewDay = Mid(CDRnib(0), 1, 2)
 
-                ' The file name starts with a ten-character prefix laid out as DDDD_MM_YY. Renames
+                ' The file name starts with a ten-character prefix laid out as YYYY_MM_DD. Renames
                 ' replace only that prefix and keep Mid(..., 11) onward.
-                myOldD = Mid(OrgUrl.Text, 1, 4)
-                myOldM = Mid(OrgUrl.Text, 6, 2)
-                myOldY = Mid(OrgUrl.Text, 9, 2)
+                myOldYear = Mid(OrgUrl.Text, 1, 4)
+                myOldMonth = Mid(OrgUrl.Text, 6, 2)
+                myOldDay = Mid(OrgUrl.Text, 9, 2)
                 ' Items whose three parts are not all nonzero numbers are left untouched.
-                If Val(myNewD) <> 0 And Val(myNewM) <> 0 And Val(myNewY) <> 0 Then
+                If Val(myNewYear) <> 0 And Val(myNewMonth) <> 0 And Val(myNewDay) <> 0 Then
                     myFileExist = False
                     Dim myStoredirN As String
                     myStoredirN = myStoredirM
-                    ' Only a change in D or M moves files to another folder. A change in Y alone
-                    ' renames them in place.
-                    If myOldD <> myNewD Or myOldM <> myNewM Then ' New Folder
+                    ' Only a change in year or month moves files to another folder. A change in the
+                    ' day alone renames them in place.
+                    If myOldYear <> myNewYear Or myOldMonth <> myNewMonth Then ' New Folder
                         myFileExist = True
-                        myStoredirN = Konfig.PlStorePath.Text + myNewD + "_" + myNewM + "\"
+                        myStoredirN = Konfig.PlStorePath.Text + myNewYear + "_" + myNewMonth + "\"
                     End If
-                    If myOldY <> myNewY Then myFileExist = True
+                    If myOldDay <> myNewDay Then myFileExist = True
                     If myFileExist = True Then
                         If My.Computer.FileSystem.FileExists(myStoredirM + OrgUrl.Text) = True Then
                             Dim myOldNameTXT As String
@@ -96,14 +96,14 @@ Partial Public Class Form1
                             ' file exists too.
                             myOldNameTXT = Mid(OrgUrl.Text, 1, Len(OrgUrl.Text) - 3)
                             If My.Computer.FileSystem.FileExists(myStoredirM + myOldNameTXT + "xml") = True Then
-                                myNewNameTXT = myNewD + "_" + myNewM + "_" + myNewY + Mid(myOldNameTXT, 11, 1000)
+                                myNewNameTXT = myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(myOldNameTXT, 11, 1000)
                                 Try
-                                    Meldung("Rename " + myStoredirM + OrgUrl.Text + " in " + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000), True)
+                                    Meldung("Rename " + myStoredirM + OrgUrl.Text + " in " + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000), True)
                                     ' RenameFile takes a bare name, so the file stays in
                                     ' myStoredirM until the move below.
-                                    My.Computer.FileSystem.RenameFile(myStoredirM + OrgUrl.Text, myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000))
+                                    My.Computer.FileSystem.RenameFile(myStoredirM + OrgUrl.Text, myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000))
                                 Catch ex As Exception
-                                    If Err.Number() <> 0 Then Meldung(" Error in rename Audio File " + Str(Err.Number()) + " " + myStoredirM + OrgUrl.Text + " " + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000), True)
+                                    If Err.Number() <> 0 Then Meldung(" Error in rename Audio File " + Str(Err.Number()) + " " + myStoredirM + OrgUrl.Text + " " + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000), True)
                                 End Try
                                 Try
                                     Meldung("Rename " + myStoredirM + myOldNameTXT + "xml in " + myNewNameTXT + "xml", True)
@@ -127,9 +127,9 @@ Partial Public Class Form1
                                 If myStoredirN <> myStoredirM Then
                                     Try
                                         Meldung("copy audio file in folder " + myStoredirN, True)
-                                        My.Computer.FileSystem.MoveFile(myStoredirM + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000), myStoredirN + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000))
+                                        My.Computer.FileSystem.MoveFile(myStoredirM + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000), myStoredirN + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000))
                                     Catch ex As Exception
-                                        If Err.Number() <> 0 Then Meldung(" Error in Move File " + Str(Err.Number()) + " " + myStoredirM + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000) + " -> " + myStoredirN + myNewD + "_" + myNewM + "_" + myNewY + Mid(OrgUrl.Text, 11, 1000), True)
+                                        If Err.Number() <> 0 Then Meldung(" Error in Move File " + Str(Err.Number()) + " " + myStoredirM + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000) + " -> " + myStoredirN + myNewYear + "_" + myNewMonth + "_" + myNewDay + Mid(OrgUrl.Text, 11, 1000), True)
                                     End Try
                                     Try
                                         Meldung("copy xml file in folder " + myStoredirN, True)
