@@ -15,7 +15,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub PLTimer_Tick(sender As System.Object, e As System.EventArgs) Handles PLTimer.Tick
 
-        Dim ExtMode As String
+        Dim RemoteTrack As String
         Dim AktCntr As Integer
 
         Try
@@ -75,13 +75,13 @@ Partial Public Class Form1
 
                         Case Else
                             If Mid(JobBuffer.Items.Item(0), 1, 4) = "TRAC" Then
-                                ExtMode = Mid(JobBuffer.Items.Item(0), 5, 255)
+                                RemoteTrack = Mid(JobBuffer.Items.Item(0), 5, 255)
                                 ' A track given as DD_MM_YYYY... is rewritten to YYYY_MM_DD..., so
                                 ' "DD_MM_YYYYrest" becomes "YYYY_MM_DDrest". Either form then has
                                 ' "_" at position 5.
-                                If Mid(ExtMode, 3, 1) = "_" Then ExtMode = Mid(ExtMode, 7, 4) & "_" + Mid(ExtMode, 4, 3) & Mid(ExtMode, 1, 2) & Mid(ExtMode, 11, 1000)
-                                If Mid(ExtMode, 5, 1) = "_" Then
-                                    Periode = Mid(ExtMode, 1, 7)
+                                If Mid(RemoteTrack, 3, 1) = "_" Then RemoteTrack = Mid(RemoteTrack, 7, 4) & "_" + Mid(RemoteTrack, 4, 3) & Mid(RemoteTrack, 1, 2) & Mid(RemoteTrack, 11, 1000)
+                                If Mid(RemoteTrack, 5, 1) = "_" Then
+                                    Periode = Mid(RemoteTrack, 1, 7)
 
                                     Dim ViewAllow As Boolean
                                     ViewAllow = False
@@ -89,7 +89,7 @@ Partial Public Class Form1
                                         ' The user name starts at position 16 and ends before the
                                         ' first ".". If an underscore is still present, only the
                                         ' first character is dropped.
-                                        Dim showuser As String = Mid(ExtMode, 16, 100)
+                                        Dim showuser As String = Mid(RemoteTrack, 16, 100)
                                         If InStr(showuser, ".") > 0 Then showuser = Mid(showuser, 1, InStr(showuser, ".") - 1)
                                         If InStr(showuser, "_") > 0 Then showuser = Mid(showuser, 2, 100)
                                         ' With MoreUser visible, the name must match one of its
@@ -116,12 +116,12 @@ Partial Public Class Form1
                                             SysStatus.Text = "Loading...."
                                             FileTrans = True
 
-                                            OrgUrl.Text = ExtMode
-                                            rSendToServer("Player:SF" & ExtMode)
+                                            OrgUrl.Text = RemoteTrack
+                                            rSendToServer("Player:SF" & RemoteTrack)
                                             playRemote = True
                                         Else
                                             EE.PerformClick()
-                                            BrowseTrack(ExtMode)
+                                            BrowseTrack(RemoteTrack)
                                             If DirEmpty = False Then
                                                 ButPlay.PerformClick()
                                             End If
@@ -135,7 +135,7 @@ Partial Public Class Form1
 
                                 Else
                                     ' Reached when position 5 is not "_" even after reordering.
-                                    Meldung("Invalid Track " & ExtMode, True)
+                                    Meldung("Invalid Track " & RemoteTrack, True)
                                     SysStatus.Text = "RC: invalid track name"
 
                                 End If

@@ -393,12 +393,12 @@ Partial Public Class Form1
                 NoteDatei = Datei
                 f = New FileInfo(Datei)
                 If f.Exists = True Then
-                    Using yr01 As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.GetEncoding(1252))
+                    Using noteReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.GetEncoding(1252))
                         'lines einzeln lesen
                         Do
                             ' In VB, Nothing compares equal to "", so the end-of-file Nothing is
                             ' skipped here and the loop test then ends the read.
-                            ReadNext = yr01.ReadLine
+                            ReadNext = noteReader.ReadLine
                             If ReadNext <> "" Then
                                 ' A line counts as a mark if it contains SNAP anywhere, but the fields
                                 ' are read from fixed positions, so SNAP must start the line. Any
@@ -416,7 +416,7 @@ Partial Public Class Form1
                                 End If
                             End If
                         Loop Until ReadNext Is Nothing
-                        yr01.Close()
+                        noteReader.Close()
                     End Using
                 End If
             End If

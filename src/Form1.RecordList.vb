@@ -100,7 +100,7 @@ Partial Public Class Form1
         If Konfig.PlStorePath.Text = "" Then Exit Sub
         Dim dirF As System.IO.FileInfo()
         Dim RecDir As DirectoryInfo
-        Dim qry, qry3 As IOrderedEnumerable(Of FileInfo)
+        Dim qryUp, qryDown As IOrderedEnumerable(Of FileInfo)
         Try
             Periode = Mid(track, 1, 7)
             RecDir = New DirectoryInfo(Konfig.PlStorePath.Text & Periode & "\")
@@ -124,11 +124,11 @@ Partial Public Class Form1
 
 
             If DateHeader.Tag = "" Then
-                qry = From fi In dirF Order By fi.ToString Ascending
-                MainLog.DataSource = New List(Of String)(From fi In qry Select fi.Name)
+                qryUp = From fi In dirF Order By fi.ToString Ascending
+                MainLog.DataSource = New List(Of String)(From fi In qryUp Select fi.Name)
             Else
-                qry3 = From fi In dirF Order By fi.ToString Descending
-                MainLog.DataSource = New List(Of String)(From fi In qry3 Select fi.Name)
+                qryDown = From fi In dirF Order By fi.ToString Descending
+                MainLog.DataSource = New List(Of String)(From fi In qryDown Select fi.Name)
             End If
             LabEintr.Text = MainLog.Items.Count.ToString
             KeinFile()
@@ -177,14 +177,13 @@ Partial Public Class Form1
         Dim TANname As String
         Dim fsize As String
         Dim dateORG As String
-        Dim tmpstr As Integer
         Dim Tmm As Double
         Dim cc As Long
         Dim ActPath As String
         Dim arrT() As Object
         Dim DevsE, DevsA As String
         Dim RecDir As DirectoryInfo
-        Dim qry, qry3 As IOrderedEnumerable(Of FileInfo)
+        Dim qryUp, qryDown As IOrderedEnumerable(Of FileInfo)
         Try
             ' Source folder priority: last-played, own favourites, system favourites, then player
             ' folder, archive, slave share, period folder.
@@ -318,12 +317,12 @@ Partial Public Class Form1
 
             mycnt = 0
             If DateHeader.Tag = "" Then
-                qry = From fi In dirF Order By fi.ToString Ascending
-                MainLog.DataSource = New List(Of String)(From fi In qry Select fi.Name)
+                qryUp = From fi In dirF Order By fi.ToString Ascending
+                MainLog.DataSource = New List(Of String)(From fi In qryUp Select fi.Name)
                 UpOrdown = False
             Else
-                qry3 = From fi In dirF Order By fi.ToString Descending
-                MainLog.DataSource = New List(Of String)(From fi In qry3 Select fi.Name)
+                qryDown = From fi In dirF Order By fi.ToString Descending
+                MainLog.DataSource = New List(Of String)(From fi In qryDown Select fi.Name)
                 UpOrdown = True
             End If
             laenge = MainLog.DataSource.Count - 1
@@ -346,9 +345,8 @@ Partial Public Class Form1
                 ' Files under 1000 bytes give 0 and get no size column.
                 If Len(fsize) > 3 Then fsize = Mid(fsize, 1, Len(fsize) - 3) & "." & Mid(fsize, Len(fsize) - 2, 80)
                 fsize = Space(20) & fsize
-                tmpstr = Len(fsize) - 5
                 ' Drops 4 of the 20 padding spaces, leaving 16 before the number.
-                fsize = Mid(fsize, 5, tmpstr + 1)
+                fsize = Mid(fsize, 5, Len(fsize) - 4)
                 If arrT.Count > 3 Then
                     ' A three-digit time lacks its leading zero: "930" → "0930" → "09:30".
                     If Len(arrT(3)) = 3 Then arrT(3) = "0" + arrT(3)
