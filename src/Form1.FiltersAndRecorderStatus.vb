@@ -391,9 +391,9 @@ Partial Public Class Form1
         ' Any non-empty port text enables the link, with no check that it is numeric. iQMLinkOK is
         ' set either way.
         If Konfig.iSSPort.Text = "" Then
-            iQMEneabled = False
+            iQMEnabled = False
         Else
-            iQMEneabled = True
+            iQMEnabled = True
         End If
         iQMLinkOK = True
     End Sub
@@ -407,17 +407,17 @@ Partial Public Class Form1
         ' give a non-zero Val.
         If Konfig.HttpServer.Checked = True Then
             If Val(Konfig.PortServer.Text) = 0 Then
-                rEneabled = False
+                rEnabled = False
             Else
-                rEneabled = True
+                rEnabled = True
             End If
             If Val(Konfig.IPserver.Text) = 0 Then
-                rEneabled = False
+                rEnabled = False
             End If
         Else
-            rEneabled = False
+            rEnabled = False
         End If
-        If rEneabled = True Then
+        If rEnabled = True Then
             SRVtry.Visible = True
             SRVtry.BackColor = Color.Transparent
         End If

@@ -148,7 +148,7 @@ Partial Public Class Form1
                             'Limitation
                             rlinkDown()
                             rLinkOK = False
-                            rEneabled = False
+                            rEnabled = False
 
                     End Select
                 Else
@@ -240,7 +240,7 @@ Partial Public Class Form1
                             'Limitation
                             ReclinkDown()
                             LinkOK = False
-                            RecEneabled = False
+                            RecEnabled = False
                             RecMessage.Text = "Restart Player"
                     End Select
 
@@ -339,7 +339,7 @@ Partial Public Class Form1
                         Case Else
                             iQMlinkDown()
                             iQMLinkOK = False
-                            iQMEneabled = False
+                            iQMEnabled = False
 
                     End Select
 

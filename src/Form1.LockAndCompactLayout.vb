@@ -340,7 +340,7 @@ Partial Public Class Form1
             ListView1.Visible = True
             ManiStatus.Visible = True
             ' RecPannel is shown only when recording is enabled.
-            If RecEneabled = True Then
+            If RecEnabled = True Then
                 RecPannel.Visible = True
             End If
         End If

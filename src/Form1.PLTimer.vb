@@ -154,7 +154,7 @@ Partial Public Class Form1
 
             End If
 
-            If RecEneabled = True Then
+            If RecEnabled = True Then
 
                 RecKeepAlive = RecKeepAlive + 1
 
@@ -216,7 +216,7 @@ Partial Public Class Form1
 
                 End If
 
-                ' Recorder lines are handled only while RecEneabled is True.
+                ' Recorder lines are handled only while RecEnabled is True.
                 Try
                     ' Stringshandeling
 
@@ -320,7 +320,7 @@ Partial Public Class Form1
 
             End If
 
-            If rEneabled = True Then
+            If rEnabled = True Then
                 rKeepAlive = rKeepAlive + 1
                 ' The counter is reset whenever it passes 3, so this block runs on every fourth
                 ' increment.
@@ -371,7 +371,7 @@ Partial Public Class Form1
                 End If
             End If
 
-            If iQMEneabled = True Then
+            If iQMEnabled = True Then
 
                 ' An open-call count stored in the tag makes the button alternate between red and
                 ' DimGray on each tick.

@@ -405,7 +405,7 @@ Partial Public Class Form1
             ToolTip1.SetToolTip(LabID, "Unique record ID")
             ToolTip1.SetToolTip(TTRpic, "Time to Answer (ringing time)")
             VideoSwitch = False
-            If RecEneabled = True Then RecPannel.Visible = True
+            If RecEnabled = True Then RecPannel.Visible = True
             LessAudio()
             LessRecord()
 
@@ -437,9 +437,9 @@ Partial Public Class Form1
 
             LedVid = True : BrowseFolder.Visible = True : BrowseDir.Visible = True : ListView1.Visible = False
             ManiStatus.Text = "unknown" : ManiStatus.BackColor = Color.Transparent
-            If iQMEneabled = True Then iQMablist.Visible = False : iQMlab.Visible = False : iQMLinkLed.Visible = False : iQMlistLed.Visible = False : iQMLink.Visible = False : iQMLIst.Visible = False
+            If iQMEnabled = True Then iQMablist.Visible = False : iQMlab.Visible = False : iQMLinkLed.Visible = False : iQMlistLed.Visible = False : iQMLink.Visible = False : iQMLIst.Visible = False
 
-            If RecEneabled = True Then RecPannel.Visible = False
+            If RecEnabled = True Then RecPannel.Visible = False
         End If
         ' Processes pending messages so the visibility and size changes are drawn before the
         ' caller goes on to load records.
@@ -489,9 +489,9 @@ Partial Public Class Form1
     Private Sub iQMLink_Click(sender As Object, e As EventArgs)
         ' The link counts as enabled only when a port is configured, but iQMLinkOK is set either
         ' way.
-        If Konfig.iSSPort.Text = "" Then iQMEneabled = False Else iQMEneabled = True
+        If Konfig.iSSPort.Text = "" Then iQMEnabled = False Else iQMEnabled = True
 
-        If iQMEneabled = True Then iQMLink.BackColor = Color.DimGray
+        If iQMEnabled = True Then iQMLink.BackColor = Color.DimGray
         iQMLinkOK = True
     End Sub
 End Class

@@ -97,7 +97,7 @@ Partial Public Class Form1
 
         TagFilter.Text = TagFilt
 
-        If RecEneabled Then RecTimer.Enabled = True
+        If RecEnabled Then RecTimer.Enabled = True
 
 
         If TanSupport Then

@@ -71,7 +71,7 @@ Partial Public Class Form1
 
         ' Each time the list is shown, the recall list is requested again from the server when iQM
         ' is enabled.
-        If iQMEneabled Then iqmSendToServer("70SendRecallList")
+        If iQMEnabled Then iqmSendToServer("70SendRecallList")
 
     End Sub
 

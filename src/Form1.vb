@@ -238,7 +238,7 @@ Partial Public Class Form1
     Public ssle As Integer
     Public pl As Integer
     Public LastMasterVol As Integer
-    Public RecEneabled As Boolean
+    Public RecEnabled As Boolean
     Public PingBoolean As Boolean
     Public LinkOK As Boolean
     Public RecKeepAlive As Integer
@@ -273,7 +273,7 @@ Partial Public Class Form1
     Public TransS As Boolean
     Public Abschreib As Boolean
     Public Instring As String
-    Public iQMEneabled As Boolean
+    Public iQMEnabled As Boolean
     Public iQMPingBoolean As Boolean
     Public iQMLinkOK As Boolean
     Public iQMKeepAlive As Integer
@@ -290,7 +290,7 @@ Partial Public Class Form1
     Public iQMWarschonmal As Boolean
     Public iQMDoAussLoop As Boolean
     Public iQMInstring As String
-    Public rEneabled As Boolean
+    Public rEnabled As Boolean
     Public rPingBoolean As Boolean
     Public rLinkOK As Boolean
     Public rKeepAlive As Integer

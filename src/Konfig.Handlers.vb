@@ -58,7 +58,7 @@ Partial Public Class Konfig
         End If
 
         Form1.iQMLink.Location = New System.Drawing.Point(ramount, Form1.Normlist.Location.Y)
-        If Form1.iQMEneabled = True Then
+        If Form1.iQMEnabled = True Then
             Form1.iQMLink.Visible = True
             ramount = ramount + Form1.iQMLink.Width + larg
         Else

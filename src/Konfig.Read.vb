@@ -57,23 +57,23 @@ Partial Public Class Konfig
                                             While .MoveToNextAttribute    ' read the atributes
                                                 Select Case .Name
                                                     Case "deLp"
-                                                    ' RECIPadr and RECPort both write RecEneabled, so
+                                                    ' RECIPadr and RECPort both write RecEnabled, so
                                                     ' the one that comes last in the file wins. For
                                                     ' example, an empty address followed by a filled
                                                     ' port leaves the recorder enabled.
                                                     Case "RECIPadr"
                                                         RECIPadr.Text = Form1.AESent(.Value)
                                                         If RECIPadr.Text = "" Then
-                                                            Form1.RecEneabled = False
+                                                            Form1.RecEnabled = False
                                                         Else
-                                                            Form1.RecEneabled = True
+                                                            Form1.RecEnabled = True
                                                         End If
                                                     Case "RECPort"
                                                         RECPort.Text = Form1.AESent(.Value)
                                                         If RECPort.Text = "" Then
-                                                            Form1.RecEneabled = False
+                                                            Form1.RecEnabled = False
                                                         Else
-                                                            Form1.RecEneabled = True
+                                                            Form1.RecEnabled = True
                                                         End If
 
                                                     Case "AutoRecon"
@@ -305,22 +305,22 @@ Partial Public Class Konfig
                                                             Form1.TANtext.Visible = False
                                                         End If
                                                     ' As with the recorder, IPserver and PortServer both
-                                                    ' write rEneabled, and the later attribute decides.
+                                                    ' write rEnabled, and the later attribute decides.
                                                     ' HttpServer can still force it back to False after
                                                     ' the loop.
                                                     Case "IPserver"
                                                         IPserver.Text = Form1.AESent(.Value)
                                                         If IPserver.Text = "" Then
-                                                            Form1.rEneabled = False
+                                                            Form1.rEnabled = False
                                                         Else
-                                                            Form1.rEneabled = True
+                                                            Form1.rEnabled = True
                                                         End If
                                                     Case "PortServer"
                                                         PortServer.Text = Form1.AESent(.Value)
                                                         If PortServer.Text = "" Then
-                                                            Form1.rEneabled = False
+                                                            Form1.rEnabled = False
                                                         Else
-                                                            Form1.rEneabled = True
+                                                            Form1.rEnabled = True
                                                         End If
                                                     Case "PSpassword"
                                                         PSpassword.Text = Form1.AESent(.Value)
@@ -367,13 +367,13 @@ Partial Public Class Konfig
                                                         If .Value = "" Then iSSIPadr.Text = "127.0.0.1" Else iSSIPadr.Text = Form1.AESent(.Value)
                                                     Case "iSSPort"
                                                         iSSPort.Text = Form1.AESent(.Value)
-                                                        ' iQMEneabled depends only on the port. If the
+                                                        ' iQMEnabled depends only on the port. If the
                                                         ' iSSPort attribute is missing, the flag keeps
                                                         ' whatever value it had before this call.
                                                         If iSSPort.Text = "" Then
-                                                            Form1.iQMEneabled = False
+                                                            Form1.iQMEnabled = False
                                                         Else
-                                                            Form1.iQMEneabled = True
+                                                            Form1.iQMEnabled = True
                                                         End If
                                                     Case "FGiqm"
                                                         If Form1.AESent(.Value) = "ON" Then
@@ -479,12 +479,12 @@ Partial Public Class Konfig
 
             ' Controls are enabled or disabled only here, once all recorder and iQM attributes
             ' have been read.
-            If Form1.RecEneabled Then
+            If Form1.RecEnabled Then
                 Form1.RecElemente(True)
             Else
                 Form1.RecElemente(False)
             End If
-            If Form1.iQMEneabled Then
+            If Form1.iQMEnabled Then
                 Form1.iqmElemente(True)
             Else
                 Form1.iqmElemente(False)
@@ -506,7 +506,7 @@ Partial Public Class Konfig
 
 
             ' Server mode takes the password from PSpassword as returned by Form1.AESver, not the
-            ' plain dialog text. When server mode is off, rEneabled is cleared even if an address
+            ' plain dialog text. When server mode is off, rEnabled is cleared even if an address
             ' and port were read.
             If HttpServer.Checked Then
                 Form1.BeAslave = True
@@ -514,7 +514,7 @@ Partial Public Class Konfig
                 Form1.HttpPassword = Form1.AESver(PSpassword.Text)
             Else
                 Form1.BeAslave = False
-                Form1.rEneabled = False
+                Form1.rEnabled = False
             End If
 
             ' Like the server password, the recorder password on Form1 is the AESver result of the

@@ -113,7 +113,7 @@ Public Class LinksTests
         f.RecorderPassword = f.AESver("rpw")
         f.NoRecCred = False
         f.LinkOK = False
-        f.RecEneabled = True
+        f.RecEnabled = True
         f.RecElemente(True)
         Return f
     End Function
@@ -131,7 +131,7 @@ Public Class LinksTests
 
     ''' <summary>Ends the link as the program finds a lost one: its keep-alive fails.</summary>
     Private Shared Sub Close(f As ixbeDex.Form1, peer As Peer)
-        f.RecEneabled = False
+        f.RecEnabled = False
         f.RecElemente(False)
         peer.Dispose()
         UI.Pump(3, Function()
@@ -151,7 +151,7 @@ Public Class LinksTests
         Konfig.iSSPort.Text = peer.Port
         f.iQMLinkOK = False
         f.iQMPingBoolean = False
-        f.iQMEneabled = True
+        f.iQMEnabled = True
         f.iqmElemente(True)
         Return f
     End Function
@@ -167,7 +167,7 @@ Public Class LinksTests
     End Function
 
     Private Shared Sub CloseQueue(f As ixbeDex.Form1, peer As Peer)
-        f.iQMEneabled = False
+        f.iQMEnabled = False
         peer.Dispose()
         UI.Pump(3, Function()
                        f.iqmSendToServer("01SendData00")
@@ -379,7 +379,7 @@ Public Class LinksTests
                            Assert.Equal("", items(19).Text)
                            Assert.Equal("03", f.iQMLIst.Tag)
                            ' The server closes the link: the listener alone sees it.
-                           f.iQMEneabled = False
+                           f.iQMEnabled = False
                            peer.Dispose()
                            Assert.True(UI.Pump(3, Function() Not f.iQMLinkOK), "link lost")
                        Finally
@@ -402,12 +402,12 @@ Public Class LinksTests
                    f.iQMLinkOK = False
                    f.iQMPingBoolean = True
                    f.PingBoolean = True      ' the recorder reachable, as its own ping found
-                   f.iQMEneabled = True
+                   f.iQMEnabled = True
                    Try
                        Assert.True(ServeQueue(f, 5, Function() f.SysStatus.Text = "Link to iQM fails"))
                        Assert.True(f.PingBoolean)
                    Finally
-                       f.iQMEneabled = False
+                       f.iQMEnabled = False
                        f.PingBoolean = False
                    End Try
                End Sub)
@@ -502,7 +502,7 @@ Public Class LinksTests
                        Konfig.PlStorePath.Text = "\"
                        Konfig.IPserver.Text = "127.0.0.1"
                        Konfig.PortServer.Text = port
-                       f.rEneabled = True
+                       f.rEnabled = True
                        f.BeAslave = True
                        f.HttpPassword = f.AESver("spw")
                        f.StoreRoot = f.MySHD
@@ -545,12 +545,12 @@ Public Class LinksTests
                        Assert.True(has("Player:SF2024_05_14_0930_4711.I.200.wav"))
                        Assert.False(f.FileTrans)
                        ' The server goes away: the listener alone sees the closed link.
-                       f.rEneabled = False
+                       f.rEnabled = False
                        p.Kill()
                        Assert.True(UI.Pump(3, Function() Not f.rLinkOK), "link lost")
                    Finally
                        f.ButStop.PerformClick()
-                       f.rEneabled = False
+                       f.rEnabled = False
                        If Not p.HasExited Then p.Kill()
                        UI.Pump(3, Function()
                                       f.rSendToServer("Player:KA")
@@ -578,7 +578,7 @@ Public Class LinksTests
                        f.rLinkOK = False
                        f.rPingBoolean = True               ' as the ping just before found it
                        f.rKeepAlive = 3
-                       f.rEneabled = True
+                       f.rEnabled = True
                        Try
                            Assert.True(UI.Pump(5, Function() f.SysStatus.Text = "Link to Record Server fails"))
                            Assert.False(f.rLinkOK)
@@ -586,7 +586,7 @@ Public Class LinksTests
                            Konfig.IPserver.Text = "127.0.0.1"
                            f.rKeepAlive = 5
                            Assert.True(UI.Pump(10, Function() peer.Connects = 1 AndAlso f.rLinkOK), "connect")
-                           f.rEneabled = False
+                           f.rEnabled = False
                            File.WriteAllBytes(f.MySHD.Replace("\", "/") & name, {})
                            f.Http_Anfrage("SF", name)
                            Assert.True(peer.Has("Player:SF" & name))
@@ -603,7 +603,7 @@ Public Class LinksTests
                            Assert.False(f.HttpJob)
                            answer.Join()
                        Finally
-                           f.rEneabled = False
+                           f.rEnabled = False
                            peer.Dispose()
                            UI.Pump(3, Function() Not f.rLinkOK)
                            File.Delete(f.MySHD.Replace("\", "/") & name)
